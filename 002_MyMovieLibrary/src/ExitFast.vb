@@ -1,0 +1,9 @@
+Imports Ionic.Zip
+Imports Microsoft.VisualBasic.FileIO.FileSystem
+
+''' <summary>
+''' Module members are shared, so every caller sees one value, initially False.
+''' </summary>
+Friend Module ExitFast
+    Public a As Boolean
+End Module
