@@ -6,7 +6,7 @@ Module IMDB
     ''' This is copied once when the module is first used, so later changes to Database.DataPath are
     ''' not seen here.
     ''' </summary>
-    Public DataPath As String = Database.DataPath
+    Private DataPath As String = Database.DataPath
 
     Public Sub SetProxy()
 
