@@ -110,7 +110,7 @@ Public Class Reports
                     Me.ReportHTML = Me.ReportHTML.Replace(Me.OldPicURLs(i), NewPicURLs(i))
                     ' The copy goes to the absolute folder, while the HTML keeps the relative path
                     ' so the saved page finds pictures next to itself.
-                    My.Computer.FileSystem.CopyFile(Me.OldPicURLs(i), NewPicURLs(i).Replace(RelativeFolderPath, FolderPath))
+                    My.Computer.FileSystem.CopyFile(Me.OldPicURLs(i), NewPicURLs(i).Replace(RelativeFolderPath, FolderPath), True)
                 Next
             End If
 
