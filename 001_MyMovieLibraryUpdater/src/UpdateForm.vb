@@ -52,7 +52,7 @@ Public Class UpdateForm
 
         'Check if the program is running - if it does - kill it so we can update the files
         Dim AllProcess() As System.Diagnostics.Process
-        AllProcess = System.Diagnostics.Process.GetProcesses
+        AllProcess = System.Diagnostics.Process.GetProcessesByName("My Movie Library")
         For Index As Integer = 0 To AllProcess.GetUpperBound(0)
             If AllProcess(Index).ProcessName = "My Movie Library" Then
                 WriteDebugLog("The program is running - killing it..")
@@ -431,7 +431,7 @@ Public Class UpdateForm
             lbStatus.Text = "Update successfully completed!"
             Application.DoEvents()
             Threading.Thread.Sleep(2000)
-            Process.Start(My.Computer.FileSystem.CurrentDirectory & "\My Movie Library.exe")
+            Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory, "My Movie Library.exe"))
             Me.Close()
         Else
             lbStatus.Text = "Update failed!"

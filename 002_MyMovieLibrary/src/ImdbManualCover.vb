@@ -46,7 +46,7 @@ Public Class ImdbManualCover
 
                 ' Download thumbnails from IMDB to Temp folder and saving to ThumbnailList.Image
                 IMDB.webClient.DownloadFile(New Uri(surl), My.Computer.FileSystem.SpecialDirectories.Temp & "\MyMoveLibraryThumbs\" & fileNumber & ".jpg")
-                Dim bm As Bitmap = Bitmap.FromFile(My.Computer.FileSystem.SpecialDirectories.Temp & "\MyMoveLibraryThumbs\" & fileNumber & ".jpg")
+                Dim bm As Bitmap = Bitmap.FromFile(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "MyMoveLibraryThumbs", fileNumber & ".jpg"))
                 ThumbnailList.Images.Add(bm)
                 bm.Dispose()
 

@@ -149,6 +149,8 @@ Public Class Startup
         Timer1.Stop()
         If RunUpdateNow = False Then
             Me.Hide()
+            ' The worker's Main is its own thread's, whose Load never ran: the proxy is set here.
+            IMDB.SetProxy()
         End If
         BackgroundWorker1.RunWorkerAsync()
     End Sub
@@ -239,7 +241,7 @@ Public Class Startup
         ' Relaunches the program after the splash closes, so the migrated database is opened by a
         ' fresh instance.
         If Restart = True Then
-            System.Diagnostics.Process.Start(My.Computer.FileSystem.CurrentDirectory & "\My Movie Library.exe")
+            System.Diagnostics.Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory, "My Movie Library.exe"))
         End If
     End Sub
 
@@ -263,7 +265,7 @@ Public Class Startup
         ' Update.exe is preferred over Update7.exe. Whichever is started, this program exits so
         ' the updater can replace its files.
         If updateversion = 7 Then
-            System.Diagnostics.Process.Start(My.Computer.FileSystem.CurrentDirectory & "\Update.exe")
+            System.Diagnostics.Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory, "Update.exe"))
             Application.Exit()
         Else
             If updateversion7 = 7 Then
