@@ -414,6 +414,42 @@ Partial Public Class Main
         Return SettingsValue
     End Function
     ''' <summary>
+    ''' Points the table adapters at Library.mdb in Database.DataPath (the |DataDirectory| of their
+    ''' connection string) and fills the tables. Only the first call does this.
+    ''' </summary>
+    Public Sub ConnectToDB()
+        If DBconnected Then Return
+        AppDomain.CurrentDomain.SetData("DataDirectory", Database.DataPath)
+        If LibraryDataSet Is Nothing Then LibraryDataSet = New LibraryDataSet
+        MoviesTableAdapter = If(MoviesTableAdapter, New LibraryDataSetTableAdapters.MoviesTableAdapter)
+        FilesTableAdapter = If(FilesTableAdapter, New LibraryDataSetTableAdapters.FilesTableAdapter)
+        ListsTableAdapter = If(ListsTableAdapter, New LibraryDataSetTableAdapters.ListsTableAdapter)
+        SettingsTableAdapter = If(SettingsTableAdapter, New LibraryDataSetTableAdapters.SettingsTableAdapter)
+        FilenameConversionTableAdapter = If(FilenameConversionTableAdapter, New LibraryDataSetTableAdapters.FilenameConversionTableAdapter)
+        RentTableAdapter = If(RentTableAdapter, New LibraryDataSetTableAdapters.RentTableAdapter)
+        MoviesTableAdapter.Fill(LibraryDataSet.Movies)
+        FilesTableAdapter.Fill(LibraryDataSet.Files)
+        ListsTableAdapter.Fill(LibraryDataSet.Lists)
+        SettingsTableAdapter.Fill(LibraryDataSet.Settings)
+        FilenameConversionTableAdapter.Fill(LibraryDataSet.FilenameConversion)
+        RentTableAdapter.Fill(LibraryDataSet.Rent)
+        DBconnected = True
+    End Sub
+    ''' <summary>
+    ''' The ID that the database gives the next movie, so that a new movie's ID and Movie_ID are
+    ''' equal. Movies.ID is an AUTOINCREMENT key: one above the last ID handed out, which SQLite
+    ''' keeps in sqlite_sequence (no row there before the first movie).
+    ''' </summary>
+    Public Function GetNewID() As Integer
+        Dim con As New OleDb.OleDbConnection(My.Settings.LibraryConnectionString)
+        con.Open()
+        Dim cmd As New OleDb.OleDbCommand("SELECT seq FROM sqlite_sequence WHERE name = ?", con)
+        cmd.Parameters.AddWithValue(Nothing, "Movies")
+        Dim lastID As Object = cmd.ExecuteScalar()
+        con.Close()
+        Return CInt(lastID) + 1
+    End Function
+    ''' <summary>
     ''' Selection follows the first selected cell, not e.RowIndex. A click in column 0 toggles that
     ''' row's check value and tint instead of selecting the whole row.
     ''' </summary>
@@ -542,5 +578,11 @@ Partial Public Class Main
 
     End Sub
 
+
+    Private Sub btnSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettings.Click
+        Using Settings As New SettingsForm
+            Settings.ShowDialog(Me)
+        End Using
+    End Sub
 
 End Class

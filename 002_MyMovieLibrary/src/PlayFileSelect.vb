@@ -166,7 +166,7 @@ Public Class PlayFileSelect
 
         'Add one to the times played and change the last played date to the current date
         Dim timesPlayed As Integer
-        If Main.LibraryDataSet.Movies.Rows(currentMovieRow).Item(16).Equals(DBNull.Value) Then
+        If Main.LibraryDataSet.Movies.Rows(currentMovieRow).Item(17).Equals(DBNull.Value) Then
             timesPlayed = 1
         Else
             timesPlayed = currentMovie.TimesPlayed + 1
