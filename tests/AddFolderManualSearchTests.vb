@@ -6,12 +6,8 @@ Public Class AddFolderManualSearchTests
     ''' </summary>
     <Fact>
     Public Sub ChosenResultIsWrittenIntoTheCallingRow()
-        Dim Port As Integer = 18000 + New Random().Next(1000)
-        Dim ServerExe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "MovieServer", "bin", "Debug", "net48", "MovieServer.exe")
-        Dim Server As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", """" & ServerExe & """ " & Port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Try
-            Server.StandardOutput.ReadLine() ' "MovieServer listening on ..."
-            My_Movie_Library.My.MyProject.Forms.Main.ProxyURL = "127.0.0.1:" & Port
+        Using Server As New StandInServer()
+            My_Movie_Library.My.MyProject.Forms.Main.ProxyURL = "127.0.0.1:" & Server.Port
 
             Dim Caller = My_Movie_Library.My.MyProject.Forms.AddFolder
             Caller.SearchedYet = True
@@ -42,8 +38,6 @@ Public Class AddFolderManualSearchTests
             Assert.Equal("Harbor of Glass (2011)", Caller.dgFilelist.Rows(0).Cells(3).Value)
             Assert.True(Caller.btnGetInfo.Enabled)
             Assert.True(Dialog.IsDisposed)
-        Finally
-            Server.Kill()
-        End Try
+        End Using
     End Sub
 End Class
