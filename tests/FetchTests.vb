@@ -130,6 +130,9 @@ Public Class FetchTests
         Assert.True(Covers.Visible)
         Assert.Equal(6, Covers.lvThumbnail.Items.Count)
         Assert.Equal(6, Covers.ThumbnailList.Images.Count)
+        ' Shown, the list view draws its thumbnails
+        Covers.lvThumbnail.Refresh()
+        Application.DoEvents()
         ' The first item shows the last thumbnail: still 5
         Covers.lvThumbnail.Items(0).Selected = True
         Covers.btnAddMovie.PerformClick()

@@ -47,7 +47,7 @@ Public Class ImdbManualCover
                 ' Download thumbnails from IMDB to Temp folder and saving to ThumbnailList.Image
                 IMDB.webClient.DownloadFile(New Uri(surl), My.Computer.FileSystem.SpecialDirectories.Temp & "\MyMoveLibraryThumbs\" & fileNumber & ".jpg")
                 Dim bm As Bitmap = Bitmap.FromFile(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "MyMoveLibraryThumbs", fileNumber & ".jpg"))
-                ThumbnailList.Images.Add(bm)
+                ThumbnailList.Images.Add(New Bitmap(bm))
                 bm.Dispose()
 
             Catch ex As Exception
