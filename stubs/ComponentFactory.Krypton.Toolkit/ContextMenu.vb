@@ -82,33 +82,28 @@ Public Class KryptonContextMenuItems
     End Sub
 End Class
 
-''' <summary>A menu item: clicking it raises Click and then its KryptonCommand's Execute.</summary>
+''' <summary>A menu item: clicking it raises its KryptonCommand's Execute.</summary>
 Public Class KryptonContextMenuItem
     Inherits KryptonContextMenuItemBase
 
     Public Property Text As String = ""
-    Public Property Image As Image
     Public Property KryptonCommand As KryptonCommand
 
-    Public Event Click As EventHandler
-
     Friend Overrides Sub AddTo(items As ToolStripItemCollection)
-        items.Add(New ToolStripMenuItem(Text, Image, Sub(s, e)
-                                                         RaiseEvent Click(Me, EventArgs.Empty)
-                                                         If KryptonCommand IsNot Nothing Then KryptonCommand.PerformExecute()
-                                                     End Sub))
+        items.Add(New ToolStripMenuItem(Text, Nothing, Sub(s, e)
+                                                           If KryptonCommand IsNot Nothing Then KryptonCommand.PerformExecute()
+                                                       End Sub))
     End Sub
 End Class
 
-''' <summary>A heading line in bold (Text), with ExtraText after it.</summary>
+''' <summary>A heading line in bold (ExtraText).</summary>
 Public Class KryptonContextMenuHeading
     Inherits KryptonContextMenuItemBase
 
-    Public Property Text As String = "Heading"
     Public Property ExtraText As String = ""
 
     Friend Overrides Sub AddTo(items As ToolStripItemCollection)
-        Dim heading As New ToolStripLabel(Trim(Text & " " & ExtraText))
+        Dim heading As New ToolStripLabel(ExtraText)
         heading.Font = New Font(heading.Font, FontStyle.Bold)
         items.Add(heading)
     End Sub

@@ -2,7 +2,7 @@
 ' the simple Krypton controls, each the nearest System.Windows.Forms control plus the Krypton members
 ' (Values, StateCommon, ...) the designers set.
 
-''' <summary>Values of a button, label, check box or radio button: its Text and Image.</summary>
+''' <summary>Values of a button, label, check box or radio button: its Text.</summary>
 Public Class ContentValues
     Private ReadOnly _owner As Control
 
@@ -18,24 +18,13 @@ Public Class ContentValues
             _owner.Text = value
         End Set
     End Property
-
-    Public Property Image As Image
-        Get
-            Return DirectCast(_owner, ButtonBase).Image
-        End Get
-        Set(value As Image)
-            DirectCast(_owner, ButtonBase).Image = value
-        End Set
-    End Property
 End Class
 
 Friend Module Styling
-    ''' <summary>Shows a button's StateCommon: Back.Color1 as BackColor, Back.Image beside the text.</summary>
+    ''' <summary>Shows a button's StateCommon: Back.Image beside the text.</summary>
     Friend Sub ApplyButtonStyle(button As ButtonBase, style As PaletteTriple)
-        If Not style.Back.Color1.IsEmpty Then button.BackColor = style.Back.Color1
         If style.Back.Image IsNot Nothing Then
-            Dim onRight As Boolean = style.Back.ImageStyle = PaletteImageStyle.CenterRight OrElse style.Back.ImageStyle = PaletteImageStyle.RightTopNoClip OrElse
-                style.Back.ImageStyle = PaletteImageStyle.TopRight OrElse style.Back.ImageStyle = PaletteImageStyle.BottomRight
+            Dim onRight As Boolean = style.Back.ImageStyle = PaletteImageStyle.CenterRight OrElse style.Back.ImageStyle = PaletteImageStyle.RightTopNoClip
             button.Image = style.Back.Image
             button.ImageAlign = If(onRight, ContentAlignment.MiddleRight, ContentAlignment.MiddleLeft)
             button.TextImageRelation = If(onRight, TextImageRelation.TextBeforeImage, TextImageRelation.ImageBeforeText)
@@ -74,10 +63,8 @@ Public Class KryptonForm
         If _buttonSpecs Is Nothing Then Return ' a layout during the base constructor
         Dim x As Integer = ClientSize.Width - 4
         For Each spec As ButtonSpecAny In _buttonSpecs
-            If spec.Visible Then
-                x -= spec.Button.Width
-                spec.Button.Location = New Point(x, 3)
-            End If
+            x -= spec.Button.Width
+            spec.Button.Location = New Point(x, 3)
         Next
         For Each c As Control In Controls
             If TypeOf c Is KryptonHeaderGroup Then
@@ -118,17 +105,13 @@ Public Class KryptonButton
     End Property
 End Class
 
-''' <summary>A button that opens its KryptonContextMenu or ContextMenuStrip below itself when clicked.</summary>
+''' <summary>A button that opens its ContextMenuStrip below itself when clicked.</summary>
 Public Class KryptonDropButton
     Inherits KryptonButton
 
-    Public Property KryptonContextMenu As KryptonContextMenu
-
     Protected Overrides Sub OnClick(e As EventArgs)
         MyBase.OnClick(e)
-        If KryptonContextMenu IsNot Nothing Then
-            KryptonContextMenu.Show(Me, New Point(0, Height))
-        ElseIf ContextMenuStrip IsNot Nothing Then
+        If ContextMenuStrip IsNot Nothing Then
             ContextMenuStrip.Show(Me, New Point(0, Height))
         End If
     End Sub
@@ -145,7 +128,7 @@ Public Class KryptonLabel
 
     Private ReadOnly _values As ContentValues
     Private ReadOnly _stateCommon As PaletteContent
-    Private _labelStyle As LabelStyle = LabelStyle.NormalControl
+    Private _labelStyle As LabelStyle
 
     Public Sub New()
         AutoSize = True
@@ -216,18 +199,10 @@ Public Class KryptonDateTimePicker
     ''' <summary>Kept only: the calendar shows the real today.</summary>
     Public Property CalendarTodayDate As Date = Date.Today
 
-    ''' <summary>The value, or DBNull when the check box is shown and cleared.</summary>
-    Public Property ValueNullable As Object
-        Get
-            If ShowCheckBox AndAlso Not Checked Then Return DBNull.Value
-            Return Value
-        End Get
+    ''' <summary>Sets Value (callers set a Date).</summary>
+    Public WriteOnly Property ValueNullable As Object
         Set(value As Object)
-            If TypeOf value Is Date Then
-                Me.Value = CDate(value)
-            Else
-                Checked = False
-            End If
+            Me.Value = CDate(value)
         End Set
     End Property
 End Class
@@ -306,12 +281,9 @@ End Class
 Public Class KryptonManager
     Inherits Component
 
-    Public Sub New()
-    End Sub
-
     Public Sub New(container As IContainer)
         container.Add(Me)
     End Sub
 
-    Public Property GlobalPaletteMode As PaletteModeManager = PaletteModeManager.Office2007Blue
+    Public Property GlobalPaletteMode As PaletteModeManager
 End Class

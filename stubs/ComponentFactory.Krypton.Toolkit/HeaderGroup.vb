@@ -10,9 +10,7 @@ Public MustInherit Class ButtonSpec
 
     ''' <summary>The control that shows this ButtonSpec.</summary>
     Friend ReadOnly Button As New Button()
-    Private _visible As Boolean = True
-    Private _enabled As Boolean = True
-    Private _checked As ButtonCheckState = ButtonCheckState.NotCheckButton
+    Private _checked As ButtonCheckState
 
     Public Event Click As EventHandler
 
@@ -47,27 +45,6 @@ Public MustInherit Class ButtonSpec
     End Property
 
     Public Property UniqueName As String
-
-    Public Property Visible As Boolean
-        Get
-            Return _visible
-        End Get
-        Set(value As Boolean)
-            _visible = value
-            Button.Visible = value
-            Changed()
-        End Set
-    End Property
-
-    Public Property Enabled As Boolean
-        Get
-            Return _enabled
-        End Get
-        Set(value As Boolean)
-            _enabled = value
-            Button.Enabled = value
-        End Set
-    End Property
 
     ''' <summary>Checked shows the button pressed (highlighted and framed).</summary>
     Public Property Checked As ButtonCheckState
@@ -193,7 +170,6 @@ Friend Class HeaderBar
         Dim x As Integer = Width - 2 - ReservedRight
         For i As Integer = Controls.Count - 1 To 0 Step -1
             Dim b As Control = Controls(i)
-            If Not DirectCast(b.Tag, ButtonSpec).Visible Then Continue For
             Dim w As Integer = TextRenderer.MeasureText(b.Text, b.Font).Width + 10
             If DirectCast(b, Button).Image IsNot Nothing Then w += DirectCast(b, Button).Image.Width + 4
             b.Bounds = New Rectangle(x - w, 2, w, Height - 4)
@@ -215,7 +191,7 @@ Friend Class HeaderBar
         End If
         Dim right As Integer = Width - Padding.Right - ReservedRight
         For Each b As Control In Controls
-            If DirectCast(b.Tag, ButtonSpec).Visible Then right = Math.Min(right, b.Left - 2)
+            right = Math.Min(right, b.Left - 2)
         Next
         TextRenderer.DrawText(e.Graphics, Values.Heading, Font, New Rectangle(x, 0, Math.Max(0, right - x), Height), Color.FromArgb(21, 66, 139),
                               TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine)
@@ -299,7 +275,7 @@ Public Class KryptonHeaderGroup
     End Property
 
     ''' <summary>Kept only.</summary>
-    Public Property HeaderStylePrimary As HeaderStyle = HeaderStyle.Primary
+    Public Property HeaderStylePrimary As HeaderStyle
 
     Private Sub AddButtonSpec(spec As ButtonSpecHeaderGroup)
         spec.Button.Tag = spec

@@ -3,94 +3,47 @@
 ' object tells its owning control when a value changes, so the control can show it.
 
 <Flags()> Public Enum PaletteDrawBorders
-    None = 0
     Top = 1
     Bottom = 2
     Left = 4
     Right = 8
-    All = 15
-    Inherit = 16
 End Enum
 
 Public Enum HeaderStyle
-    Primary
     Secondary
-    DockActive
-    DockInactive
-    Form
-    Calendar
-    Custom1
-    Custom2
 End Enum
 
 Public Enum PaletteImageStyle
-    Inherit
-    Stretch
-    Tile
-    TileFlipX
     TileFlipY
-    TileFlipXY
     CenterLeft
-    CenterMiddle
     CenterRight
     TopLeft
-    TopMiddle
-    TopRight
-    BottomLeft
-    BottomMiddle
-    BottomRight
     LeftTopNoClip
     RightTopNoClip
 End Enum
 
 Public Enum ButtonCheckState
-    NotCheckButton
     Unchecked
     Checked
 End Enum
 
 Public Enum LabelStyle
-    NormalControl
     BoldControl
-    ItalicControl
     TitleControl
-    NormalPanel
-    BoldPanel
-    ItalicPanel
-    TitlePanel
 End Enum
 
 Public Enum PaletteColorStyle
-    Inherit
-    Solid
     Dashed
-    Linear
-    Sigma
-    Rounded
 End Enum
 
 Public Enum PaletteModeManager
     ProfessionalSystem
-    ProfessionalOffice2003
-    Office2007Blue
-    Office2007Silver
-    Office2007Black
     Office2010Blue
     Office2010Silver
-    Office2010Black
-    SparkleBlue
-    SparkleOrange
-    SparklePurple
-    Custom
 End Enum
 
 Public Enum PaletteBackStyle
     ControlClient
-    ControlAlternate
-    PanelClient
-    PanelAlternate
-    GridBackgroundList
-    GridBackgroundSheet
 End Enum
 
 ''' <summary>Base of the style objects: calls its owner's update when a value is set.</summary>
@@ -112,7 +65,7 @@ Public Class PaletteBack
 
     Private _color1 As Color = Color.Empty
     Private _image As Image
-    Private _imageStyle As PaletteImageStyle = PaletteImageStyle.Inherit
+    Private _imageStyle As PaletteImageStyle
 
     Friend Sub New(changed As Action)
         MyBase.New(changed)
@@ -157,7 +110,7 @@ Public Class PaletteBorder
         MyBase.New(changed)
     End Sub
 
-    Public Property DrawBorders As PaletteDrawBorders = PaletteDrawBorders.Inherit
+    Public Property DrawBorders As PaletteDrawBorders
 End Class
 
 ''' <summary>Short text of a content: Font and Color1 (ColorStyle is kept only).</summary>
@@ -191,7 +144,7 @@ Public Class PaletteContentText
         End Set
     End Property
 
-    Public Property ColorStyle As PaletteColorStyle = PaletteColorStyle.Inherit
+    Public Property ColorStyle As PaletteColorStyle
 End Class
 
 ''' <summary>Content: Padding (-1 meaning the default) and ShortText.</summary>
@@ -306,5 +259,5 @@ Public Class PaletteDataGridView
         End Get
     End Property
 
-    Public Property BackStyle As PaletteBackStyle = PaletteBackStyle.GridBackgroundList
+    Public Property BackStyle As PaletteBackStyle
 End Class
