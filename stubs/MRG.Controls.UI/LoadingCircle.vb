@@ -5,10 +5,7 @@ Public Class LoadingCircle
     Inherits Control
 
     Public Enum StylePresets
-        MacOSX
         Firefox
-        IE7
-        Custom
     End Enum
 
     Private WithEvents Turner As New Timer()
@@ -19,7 +16,7 @@ Public Class LoadingCircle
     Public Property OuterCircleRadius As Integer = 10
     Public Property NumberSpoke As Integer = 10
     Public Property SpokeThickness As Integer = 4
-    Public Property StylePreset As StylePresets = StylePresets.Custom
+    Public Property StylePreset As StylePresets
 
     Public Sub New()
         SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer, True)

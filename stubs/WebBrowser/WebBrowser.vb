@@ -1,27 +1,21 @@
 ' A plain stand-in for System.Windows.Forms.WebBrowser, which Mono cannot render with here: setting
 ' DocumentText on Mono's control does nothing and DocumentCompleted never fires. Compiled as source
-' into the program, so this type is used in place of the framework's. It shows nothing; it keeps
-' DocumentText and raises DocumentCompleted once the text is set, and its print and dialog members
-' return at once so the caller goes on.
+' into the program, so this type is used in place of the framework's. It shows nothing; it raises
+' DocumentCompleted once DocumentText is set, and its print and dialog members return at once so
+' the caller goes on.
 Namespace Global.System.Windows.Forms
 
     Public Class WebBrowser
         Inherits Control
 
-        Private Text_ As String = ""
-
         Public Event DocumentCompleted As WebBrowserDocumentCompletedEventHandler
 
         ''' <summary>
-        ''' The page last set. Like the real control, DocumentCompleted follows after the setter has
+        ''' Sets the page. Like the real control, DocumentCompleted follows after the setter has
         ''' returned, from the message loop of the form that holds the control.
         ''' </summary>
-        Public Property DocumentText As String
-            Get
-                Return Text_
-            End Get
+        Public WriteOnly Property DocumentText As String
             Set(ByVal value As String)
-                Text_ = value
                 If Me.IsHandleCreated OrElse (Me.TopLevelControl IsNot Nothing AndAlso Me.TopLevelControl.IsHandleCreated) Then
                     Me.BeginInvoke(New MethodInvoker(AddressOf RaiseDocumentCompleted))
                 Else

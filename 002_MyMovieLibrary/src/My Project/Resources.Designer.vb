@@ -19,15 +19,6 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend Property Culture() As Global.System.Globalization.CultureInfo
-            Get
-                Return resourceCulture
-            End Get
-            Set(ByVal value As Global.System.Globalization.CultureInfo)
-                resourceCulture = value
-            End Set
-        End Property
-
         Friend ReadOnly Property rating0() As System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("rating0", resourceCulture), System.Drawing.Bitmap)
