@@ -93,15 +93,7 @@ Public Class BackupRestoreTests
                                       Restore.dgBackupList.CurrentCell = Restore.dgBackupList.Rows(0).Cells(0)
                                       Raise(Restore.dgBackupList, GetType(DataGridView), "OnCellClick", New DataGridViewCellEventArgs(0, 0))
                                       ' Yes to "Restore backup?"
-                                      Using Ticker As New Timer With {.Interval = 100}
-                                          AddHandler Ticker.Tick, Sub()
-                                                                      For Each Box As Form In New Collections.ArrayList(Application.OpenForms)
-                                                                          If Box.GetType().Name = "MessageBoxForm" Then Box.DialogResult = DialogResult.Yes
-                                                                      Next
-                                                                  End Sub
-                                          Ticker.Start()
-                                          Restore.btnAddFolder.PerformClick()
-                                      End Using
+                                      Answering(DialogResult.Yes, Sub() Restore.btnAddFolder.PerformClick())
                                   End Sub)
 
         ' The database read anew, and the main window's list

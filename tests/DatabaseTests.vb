@@ -46,22 +46,13 @@ Public Class DatabaseTests
     ''' </summary>
     Private Shared Function RunStartup(ByVal ParamArray Args() As String) As List(Of String)
         GetType(Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(My_Movie_Library.My.MyProject.Application, New Collections.ObjectModel.ReadOnlyCollection(Of String)(Args))
-        Dim Shown As New List(Of String)
-        Using Answer As New Timer With {.Interval = 100}, Startup As New My_Movie_Library.Startup
-            AddHandler Answer.Tick, Sub()
-                                        For Each Box As Form In New Collections.ArrayList(Application.OpenForms)
-                                            If Box.GetType().Name = "MessageBoxForm" Then
-                                                Shown.Add(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box))
-                                                Box.DialogResult = DialogResult.Yes
-                                            End If
-                                        Next
-                                    End Sub
-            Answer.Start()
-            Startup.Show()
-            ' A command ends in Application.Exit; this takes its quit message.
-            If Args.Length = 1 Then Application.DoEvents()
+        Using Startup As New My_Movie_Library.Startup
+            Return Answering(DialogResult.Yes, Sub()
+                                                   Startup.Show()
+                                                   ' A command ends in Application.Exit; this takes its quit message.
+                                                   If Args.Length = 1 Then Application.DoEvents()
+                                               End Sub, True)
         End Using
-        Return Shown
     End Function
 
     <Fact>

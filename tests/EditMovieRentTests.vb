@@ -1,24 +1,6 @@
 ''' <summary>Editing a movie and renting it out, each dialog opened by its toolbar button on a main window over a new library.</summary>
 <Collection("Main window")>
 Public Class EditMovieRentTests
-    ''' <summary>Runs Act while a timer hands the first form that Act opens to Answer, which must close it.</summary>
-    Private Shared Sub Answering(ByVal Act As Action, ByVal Answer As Action(Of Form))
-        Dim Before As New Collections.ArrayList(Application.OpenForms)
-        Using Ticker As New Timer With {.Interval = 100}
-            AddHandler Ticker.Tick, Sub()
-                                        For Each Open As Form In Application.OpenForms
-                                            If Open.Visible AndAlso Not Before.Contains(Open) Then
-                                                Ticker.Stop()
-                                                Answer(Open)
-                                                Exit For
-                                            End If
-                                        Next
-                                    End Sub
-            Ticker.Start()
-            Act()
-        End Using
-    End Sub
-
     Private Shared Function Member(ByVal Target As Object, ByVal Type As Type, ByVal Name As String) As Object
         Return Type.GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Target)
     End Function
@@ -54,11 +36,11 @@ Public Class EditMovieRentTests
                                 ' Change - Browse...: the path typed into the file dialog, opened in a folder
                                 ' without pictures (Mono's dialog hangs if closed while it draws thumbnails)
                                 Edit.OpenFileDialog1.InitialDirectory = My_Movie_Library.Database.DataPath
-                                Answering(Sub() Edit.btnBrowse.GetType().GetMethod("PerformExecute", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Edit.btnBrowse, Nothing),
-                                          Sub(Picker)
-                                              Member(Edit.OpenFileDialog1, GetType(FileDialog), "fileNameComboBox").Text = Picked
-                                              Member(Edit.OpenFileDialog1, GetType(FileDialog), "openSaveButton").PerformClick()
-                                          End Sub)
+                                WhileDialogOpen(Sub() Edit.btnBrowse.GetType().GetMethod("PerformExecute", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Edit.btnBrowse, Nothing),
+                                                Sub(Picker)
+                                                    Member(Edit.OpenFileDialog1, GetType(FileDialog), "fileNameComboBox").Text = Picked
+                                                    Member(Edit.OpenFileDialog1, GetType(FileDialog), "openSaveButton").PerformClick()
+                                                End Sub)
 
                                 ' The Files tab: a file added, the movie's own removed
                                 Member(Edit.ButtonSpecHeaderFiles, GetType(ComponentFactory.Krypton.Toolkit.ButtonSpec), "Button").PerformClick()
@@ -70,7 +52,7 @@ Public Class EditMovieRentTests
                                 Edit.lbAddOK.PerformClick()
                                 Assert.Equal("/movies/beta.avi", Edit.dgFiles.Rows(0).Cells(5).Value)
                                 Edit.dgFiles.CurrentCell = Edit.dgFiles.Rows(0).Cells(2)
-                                Answering(Sub() Edit.btnRemoveFile.PerformClick(), Sub(Box) Box.DialogResult = DialogResult.Yes)
+                                Answering(DialogResult.Yes, Sub() Edit.btnRemoveFile.PerformClick())
                                 Edit.btnAddMovie.PerformClick()
                             End Sub)
 

@@ -83,24 +83,6 @@ Public Class FetchTests
         Server.Dispose()
     End Sub
 
-    ''' <summary>Runs Act, answering each message box it shows with Answer; returns their titles.</summary>
-    Private Shared Function Answering(ByVal Answer As DialogResult, ByVal Act As Action) As List(Of String)
-        Dim Titles As New List(Of String)
-        Using Ticker As New Timer With {.Interval = 100}
-            AddHandler Ticker.Tick, Sub()
-                                        For Each Box As Form In New Collections.ArrayList(Application.OpenForms)
-                                            If Box.GetType().Name = "MessageBoxForm" AndAlso Box.DialogResult = DialogResult.None Then
-                                                Titles.Add(Box.Text)
-                                                Box.DialogResult = Answer
-                                            End If
-                                        Next
-                                    End Sub
-            Ticker.Start()
-            Act()
-        End Using
-        Return Titles
-    End Function
-
     ''' <summary>
     ''' AddMovie: a search with several matches lists them, Get info fills in the chosen one with its
     ''' poster; "From IMDB" opens ImdbManualCover with the title's thumbnails (over two media index

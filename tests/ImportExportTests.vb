@@ -4,24 +4,6 @@
 ''' </summary>
 <Collection("Main window")>
 Public Class ImportExportTests
-    ''' <summary>Runs Act, answering OK to each message box it shows; returns their texts.</summary>
-    Private Shared Function Answering(ByVal Act As Action) As List(Of String)
-        Dim Texts As New List(Of String)
-        Using Ticker As New Timer With {.Interval = 100}
-            AddHandler Ticker.Tick, Sub()
-                                        For Each Box As Form In New Collections.ArrayList(Application.OpenForms)
-                                            If Box.GetType().Name = "MessageBoxForm" AndAlso Box.DialogResult = DialogResult.None Then
-                                                Texts.Add(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box))
-                                                Box.DialogResult = DialogResult.OK
-                                            End If
-                                        Next
-                                    End Sub
-            Ticker.Start()
-            Act()
-        End Using
-        Return Texts
-    End Function
-
     ''' <summary>
     ''' Import: a missing file gives the code's message; a semicolon file of three movies with a
     ''' header row and quoted fields, its columns mapped to fields on the grid's first row, gives three
@@ -42,7 +24,7 @@ Public Class ImportExportTests
                             Sub(Dialog)
                                 Dim Import = DirectCast(Dialog, My_Movie_Library.Import)
                                 Import.tbFilepath.Text = ImportPath & ".missing"
-                                Assert.Equal({"You need to select a file to continue"}, Answering(Sub() Import.btnAddFolder.PerformClick()))
+                                Assert.Equal({"You need to select a file to continue"}, Answering(DialogResult.OK, Sub() Import.btnAddFolder.PerformClick(), True))
                                 Assert.Equal(0, Import.dgImportFile.RowCount)
 
                                 Import.tbFilepath.Text = ImportPath
@@ -55,7 +37,7 @@ Public Class ImportExportTests
                                 For Column = 0 To 5
                                     Import.dgImportFile.Rows(0).Cells(Column).Value = Fields(Column)
                                 Next
-                                Messages = Answering(Sub() Import.btnAddFolder.PerformClick())
+                                Messages = Answering(DialogResult.OK, Sub() Import.btnAddFolder.PerformClick(), True)
                             End Sub)
             Assert.Equal({"All 3 movies was imported."}, Messages)
 
@@ -97,7 +79,7 @@ Public Class ImportExportTests
                             Sub(Dialog)
                                 Dim Export = DirectCast(Dialog, My_Movie_Library.Export)
                                 Export.tbFilepath.Text = ExportPath
-                                Messages = Answering(Sub() Export.btnAddFolder.PerformClick())
+                                Messages = Answering(DialogResult.OK, Sub() Export.btnAddFolder.PerformClick(), True)
                             End Sub)
             Assert.Equal({"All movies successfully exported to the file '" & ExportPath & "'."}, Messages)
 

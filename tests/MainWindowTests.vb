@@ -38,15 +38,19 @@ Friend Module MainWindowLibrary
     End Sub
 
     ''' <summary>
-    ''' Runs Click, which opens a modal dialog, while a timer hands the first other visible form to
-    ''' Act, which must close it. Returns that form.
+    ''' Runs Click, which opens a modal dialog, while a timer hands the first visible form that was
+    ''' not shown before to Act, which must close it. Returns that form.
     ''' </summary>
     Public Function WhileDialogOpen(ByVal Click As Action, ByVal Act As Action(Of Form)) As Form
         Dim Dialog As Form = Nothing
+        Dim Shown As New List(Of Form)
+        For Each Open As Form In Application.OpenForms
+            If Open.Visible Then Shown.Add(Open)
+        Next
         Dim Ticker As New Timer With {.Interval = 100}
         AddHandler Ticker.Tick, Sub()
                                     For Each Open As Form In Application.OpenForms
-                                        If Open.Visible AndAlso Not TypeOf Open Is My_Movie_Library.Main Then
+                                        If Open.Visible AndAlso Not Shown.Contains(Open) Then
                                             Ticker.Stop()
                                             Dialog = Open
                                             Act(Open)
@@ -58,6 +62,27 @@ Friend Module MainWindowLibrary
         Click()
         Ticker.Dispose()
         Return Dialog
+    End Function
+
+    ''' <summary>
+    ''' Runs Act, answering each message box it shows with Answer; returns their titles, or with
+    ''' Messages their texts.
+    ''' </summary>
+    Public Function Answering(ByVal Answer As DialogResult, ByVal Act As Action, Optional ByVal Messages As Boolean = False) As List(Of String)
+        Dim Boxes As New List(Of String)
+        Using Ticker As New Timer With {.Interval = 100}
+            AddHandler Ticker.Tick, Sub()
+                                        For Each Box As Form In New Collections.ArrayList(Application.OpenForms)
+                                            If Box.GetType().Name = "MessageBoxForm" AndAlso Box.DialogResult = DialogResult.None Then
+                                                Boxes.Add(If(Messages, Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box), Box.Text))
+                                                Box.DialogResult = Answer
+                                            End If
+                                        Next
+                                    End Sub
+            Ticker.Start()
+            Act()
+        End Using
+        Return Boxes
     End Function
 
     ''' <summary>
