@@ -108,6 +108,8 @@ Public Class UpdateForm
             MsgBox(ex.Message & vbNewLine & ex.StackTrace)
             UpdateFailed = True
             BackgroundWorker1.CancelAsync()
+        Finally
+            If dbconn IsNot Nothing Then dbconn.Close()
         End Try
 
         'Assign backupdir, proxy settings and database version
@@ -199,6 +201,7 @@ Public Class UpdateForm
 
 
             Catch ex As Exception
+                WriteDebugLog(ex.Message)
             End Try
 
             If My.Computer.FileSystem.FileExists(TempDir & "\Update" & LatestBuild & ".zip") Then
@@ -212,6 +215,7 @@ Public Class UpdateForm
                         WC.DownloadFile(New Uri("http://updates.example/mymovielibrary/Update" & LatestBuild & ".zip"), TempDir & "\Update" & LatestBuild & ".zip")
                     End If
                 Catch ex As Exception
+                    WriteDebugLog(ex.Message)
                 End Try
                 If My.Computer.FileSystem.FileExists(TempDir & "\Update" & LatestBuild & ".zip") Then
                     WriteDebugLog("Download successful")
@@ -360,6 +364,8 @@ Public Class UpdateForm
                         MsgBox(ex.Message & vbNewLine & ex.StackTrace)
                         UpdateFailed = True
                         BackgroundWorker1.CancelAsync()
+                    Finally
+                        dbconn.Close()
                     End Try
                 Next
             End If
