@@ -128,6 +128,10 @@ Public Class SettingsFormTests
         Main.FilenameConversionTableAdapter.Fill(Main.LibraryDataSet.FilenameConversion)
         Assert.Equal(1, Main.LibraryDataSet.FilenameConversion.Rows.Count)
         Assert.Equal("Big Movie", My_Movie_Library.FileMangement.ConvertFilename("Big.Movie.XviD.avi"))
+        ' A rule stored without text to replace is passed over; a name without an extension stays whole
+        Main.LibraryDataSet.FilenameConversion.Rows.Add(Nothing, Nothing, "-")
+        Assert.Equal("Big Movie", My_Movie_Library.FileMangement.ConvertFilename("Big.Movie.XviD.avi"))
+        Assert.Equal("Big Movie", My_Movie_Library.FileMangement.ConvertFilename("Big Movie XviD"))
         DropWindow()
     End Sub
 

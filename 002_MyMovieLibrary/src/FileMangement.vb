@@ -26,14 +26,15 @@ Module FileMangement
 
         Next
 
-        ' Remove extension
-        Dim temp As String = InName.Remove(InName.LastIndexOf("."))
+        ' Remove extension; a name without a dot has none
+        Dim temp As String = If(InName.Contains("."), InName.Remove(InName.LastIndexOf(".")), InName)
 
         ' Rules run in order, each on the previous result: "Big.Movie.mkv" becomes "Big Movie"
         ' before the table rules.
         For r = 0 To toReplace.Count - 1
 
-            temp = temp.Replace(toReplace(r), replaceWith(r))
+            ' A rule with no text to replace is passed over: Replace of "" throws.
+            If toReplace(r) <> "" Then temp = temp.Replace(toReplace(r), replaceWith(r))
 
         Next
 

@@ -45,7 +45,7 @@ Public Class SettingsForm
         ' Ends an edit in the grid, so a row being typed is saved too.
         dgFilenameConversion.EndEdit()
         Main.FilenameConversionBindingSource.EndEdit()
-        ' A row without text to replace would stop ConvertFilename (String.Replace of ""), so it is dropped.
+        ' A row without text to replace does nothing in ConvertFilename, so it is dropped.
         For Each Row As DataRow In Main.LibraryDataSet.FilenameConversion.Select("ToReplace IS NULL OR ToReplace = ''")
             Row.Delete()
         Next
