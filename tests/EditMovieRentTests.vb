@@ -7,8 +7,8 @@ Public Class EditMovieRentTests
 
     ''' <summary>
     ''' EditMovie: changed fields, after Save, stand in the Movies row and the main window's list; a
-    ''' cover browsed to is stored as Cover\id.jpg; a file added and one removed on the Files tab
-    ''' show in the Files table.
+    ''' cover browsed to is stored as Cover\id.jpg; a file added, one removed and one added and
+    ''' removed again on the Files tab show in the Files table and the movie's file path and media.
     ''' </summary>
     <Fact>
     Public Sub SaveWritesFieldsCoverAndFiles()
@@ -53,6 +53,12 @@ Public Class EditMovieRentTests
                                 Assert.Equal("/movies/beta.avi", Edit.dgFiles.Rows(0).Cells(5).Value)
                                 Edit.dgFiles.CurrentCell = Edit.dgFiles.Rows(0).Cells(2)
                                 Answering(DialogResult.Yes, Sub() Edit.btnRemoveFile.PerformClick())
+                                ' and one added and removed again before Save
+                                Edit.btnAddFile.PerformClick()
+                                Edit.tbAddFilePath.Text = "/movies/beta.extras.mkv"
+                                Edit.lbAddOK.PerformClick()
+                                Edit.dgFiles.CurrentCell = Edit.dgFiles.Rows(2).Cells(2)
+                                Answering(DialogResult.Yes, Sub() Edit.btnRemoveFile.PerformClick())
                                 Edit.btnAddMovie.PerformClick()
                             End Sub)
 
@@ -66,6 +72,8 @@ Public Class EditMovieRentTests
             End Using
             Dim Added As My_Movie_Library.LibraryDataSet.FilesRow = Assert.Single(Saved.Files.Select("Movie_ID = " & ID))
             Assert.Equal({"/movies/beta.part2.mkv", "Beta part 2", "2", "BlueRay"}, {Added.FilePath, Added.Name, Added.Part.ToString, Added.Media})
+            ' The movie counts only the file it keeps, and its media
+            Assert.Equal({"/movies/beta.part2.mkv", "BlueRay"}, {Movie.Filepath, Movie.Media})
             Assert.Equal("Beta Redux", Main.dgMovieList.Rows(1).Cells(2).Value)
             Assert.Equal("Beta Redux (2006)", Main.lbName.Text)
         Finally

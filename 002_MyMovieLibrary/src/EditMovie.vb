@@ -215,14 +215,19 @@ Public Class EditMovie
         MovieRow.Actors = tbActors.Text
         MovieRow.Director = tbDirector.Text
         MovieRow.IMDB_ID = tbIMDB.Text
-        ' Rows marked "del" are still counted here, since Remove File only hides them.
-        If dgFiles.Rows.Count = 0 Then
+        ' Rows marked "del" are left out here and in the media below, since Remove File only
+        ' hides them.
+        Dim Kept As New List(Of Integer)
+        For i As Integer = 0 To dgFiles.Rows.Count - 1
+            If Not dgFiles.Rows(i).Cells(7).Value.ToString = "del" Then Kept.Add(i)
+        Next
+        If Kept.Count = 0 Then
             MovieRow.Filepath = "none"
-        ElseIf dgFiles.Rows.Count > 1 Then
+        ElseIf Kept.Count > 1 Then
             MovieRow.Filepath = "multiple"
         Else
             'fill the 'ONLY' filepath (this might change..)
-            MovieRow.Filepath = dgFiles.Rows(0).Cells(5).Value.ToString()
+            MovieRow.Filepath = dgFiles.Rows(Kept(0)).Cells(5).Value.ToString()
         End If
 
 
@@ -253,7 +258,7 @@ Public Class EditMovie
 
         ' Collects each distinct media across the files, so DVD, DVD, Harddisk gives "DVD,
         ' Harddisk". The General tab's media is used only when no file has one.
-        For i As Integer = 0 To dgFiles.RowCount - 1
+        For Each i As Integer In Kept
             If Not dgFiles.Rows(i).Cells(4).Value = Nothing Then
 
                 If Not oMedia.Contains(dgFiles.Rows(i).Cells(4).Value.ToString) Then 'if this is a MIXED type medium dont add it several times
@@ -348,7 +353,7 @@ Public Class EditMovie
                 Main.FilesTableAdapter.Fill(Main.LibraryDataSet.Files)
             Else
                 'else Get the old file from the DB...
-                Dim FileRowDBID As Integer
+                Dim FileRowDBID As Integer = -1
                 ' Finds the dataset row whose ID (column 0) equals the grid's hidden ID cell; if
                 ' several match, the last one wins.
                 For x As Integer = 0 To Main.LibraryDataSet.Files.Rows.Count - 1
@@ -356,6 +361,8 @@ Public Class EditMovie
                         FileRowDBID = x
                     End If
                 Next
+                ' None matches a new row removed again before Save (ID 0): nothing is stored to delete.
+                If FileRowDBID = -1 Then Continue For
 
 
                 Dim OldFileRow As LibraryDataSet.FilesRow
