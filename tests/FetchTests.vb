@@ -86,7 +86,8 @@ Public Class FetchTests
     ''' <summary>
     ''' AddMovie: a search with several matches lists them, Get info fills in the chosen one with its
     ''' poster; "From IMDB" opens ImdbManualCover with the title's thumbnails (over two media index
-    ''' pages), and the one picked becomes the cover saved with the movie.
+    ''' pages), and the one picked becomes the cover saved with the movie; a file added and removed
+    ''' again on the Files tab is not saved with it.
     ''' </summary>
     <Fact>
     Public Sub AddMovieSearchGetInfoAndCoverFromThumbnails()
@@ -122,9 +123,18 @@ Public Class FetchTests
         Assert.Equal("\Cover\temp1.jpg", Dialog.CoverPath)
         Assert.False(Dialog.NoCover)
 
+        ' Files tab: a file added and removed again is not stored with the movie
+        DirectCast(GetType(ComponentFactory.Krypton.Toolkit.ButtonSpec).GetField("Button", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog.ButtonSpecHeaderFiles), Button).PerformClick()
+        Dialog.btnAddFile.PerformClick()
+        Dialog.tbAddFilePath.Text = "/movies/harbor.of.glass.mkv"
+        Dialog.lbAddOK.PerformClick()
+        Dialog.dgFiles.CurrentCell = Dialog.dgFiles.Rows(0).Cells(2)
+        Answering(DialogResult.Yes, Sub() Dialog.btnRemoveFile.PerformClick())
+
         Dialog.btnAddCloseMovie.PerformClick()
         Dim Movie As My_Movie_Library.LibraryDataSet.MoviesRow = Main.LibraryDataSet.Movies.Rows(0)
-        Assert.Equal({"Harbor of Glass", "6,8", "tt9000002", "\Cover\1.jpg"}, {Movie.Name, Movie.Rating, Movie.IMDB_ID, Movie.Cover})
+        Assert.Equal({"Harbor of Glass", "6,8", "tt9000002", "\Cover\1.jpg", "none"}, {Movie.Name, Movie.Rating, Movie.IMDB_ID, Movie.Cover, Movie.Filepath})
+        Assert.Equal(0, Main.LibraryDataSet.Files.Rows.Count)
         Assert.True(File.Exists(Path.Combine(My_Movie_Library.Database.DataPath, "Cover", "1.jpg")))
         Covers.Close()
     End Sub

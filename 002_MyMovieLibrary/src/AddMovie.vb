@@ -32,6 +32,7 @@ Public Class AddMovie
         Dim MediaString As String
         Dim Path As String
         Dim I As Integer
+        Dim Kept As New List(Of Integer)
 
         mRow = Main.LibraryDataSet.Movies.NewMoviesRow
 
@@ -50,20 +51,23 @@ Public Class AddMovie
         mRow.IMDB_ID = tbIMDB.Text
 
         ' The Filepath summary is "none" for zero rows, "multiple" for more than one row, and the
-        ' row's own path for exactly one. Rows hidden by Remove File are still counted here and in
+        ' row's own path for exactly one. Rows marked "del" by Remove File are left out here and in
         ' the loops below.
-        If dgFiles.Rows.Count = 0 Then
+        For I = 0 To dgFiles.Rows.Count - 1
+            If Not dgFiles.Rows(I).Cells(7).Value.ToString = "del" Then Kept.Add(I)
+        Next
+        If Kept.Count = 0 Then
             mRow.Filepath = "none"
-        ElseIf dgFiles.Rows.Count > 1 Then
+        ElseIf Kept.Count > 1 Then
             mRow.Filepath = "multiple"
         Else
-            mRow.Filepath = dgFiles.Rows(0).Cells(5).Value.ToString
+            mRow.Filepath = dgFiles.Rows(Kept(0)).Cells(5).Value.ToString
         End If
 
         ' This collects each distinct media type used by the file rows. Rows with no media chosen
         ' are skipped.
         MediaList = New List(Of String)
-        For I = 0 To dgFiles.RowCount - 1
+        For Each I In Kept
             If dgFiles.Rows(I).Cells(4).Value = Nothing Then
             ElseIf MediaList.Contains(dgFiles.Rows(I).Cells(4).Value.ToString) = False Then
                 MediaList.Add(dgFiles.Rows(I).Cells(4).Value.ToString)
@@ -130,7 +134,7 @@ Public Class AddMovie
         Main.MoviesTableAdapter.Update(mRow)
         Main.MoviesTableAdapter.Fill(Main.LibraryDataSet.Movies)
 
-        For I = 0 To dgFiles.Rows.Count - 1
+        For Each I In Kept
             fRow = Main.LibraryDataSet.Files.NewFilesRow
             fRow.Movie_ID = AddID
             fRow.FilePath = dgFiles.Rows(I).Cells(5).Value.ToString
