@@ -521,7 +521,7 @@ Public Class AddMovie
         tbAddName.Text = ""
         tbAddFilePath.Text = ""
         tbAddPart.Text = ""
-        cbMedia.Text = ""
+        cbAddMedia.Text = ""
 
         PanelAddFile.Hide()
     End Sub
@@ -544,7 +544,7 @@ Public Class AddMovie
         tbAddName.Text = ""
         tbAddFilePath.Text = ""
         tbAddPart.Text = ""
-        cbMedia.Text = ""
+        cbAddMedia.Text = ""
         PanelAddFile.Hide()
     End Sub
 
