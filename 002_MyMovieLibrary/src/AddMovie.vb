@@ -335,12 +335,12 @@ Public Class AddMovie
         Else
             CoverPath = Result
             Me.NoCover = False
-            Dim fsImage As FileStream
             ' The image is read through a stream that is closed right away, rather than by opening
-            ' the file by name.
-            fsImage = New FileStream(DataPath & CoverPath, FileMode.Open, FileAccess.Read)
-            Me.PictureBox1.Image = Image.FromStream(fsImage)
-            fsImage.Close()
+            ' the file by name. An image read from a stream needs that stream while it lives, so a
+            ' copy is shown.
+            Using fsImage As New FileStream(DataPath & CoverPath, FileMode.Open, FileAccess.Read), Picture As Image = Image.FromStream(fsImage)
+                Me.PictureBox1.Image = New Bitmap(Picture)
+            End Using
             Me.GroupEditCover.ValuesSecondary.Heading = "Change or remove this photo"
         End If
 
@@ -379,8 +379,6 @@ Public Class AddMovie
         End If
     End Sub
     Private Sub btnChangeCover_ClickItem2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Execute
-        Dim fsImage As FileStream
-
         ' Reset clears any file name left by an earlier browse. After that, a cancelled dialog
         ' yields no existing file and nothing changes.
         OpenFileDialog2.Reset()
@@ -398,9 +396,9 @@ Public Class AddMovie
             My.Computer.FileSystem.CopyFile(OpenFileDialog2.FileName, DataPath & CoverPath, True)
             Application.DoEvents()
 
-            fsImage = New FileStream(DataPath & CoverPath, FileMode.Open, FileAccess.Read)
-            Me.PictureBox1.Image = Image.FromStream(fsImage)
-            fsImage.Close()
+            Using fsImage As New FileStream(DataPath & CoverPath, FileMode.Open, FileAccess.Read), Picture As Image = Image.FromStream(fsImage)
+                Me.PictureBox1.Image = New Bitmap(Picture)
+            End Using
 
             NoCover = False
         End If

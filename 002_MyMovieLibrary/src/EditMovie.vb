@@ -113,10 +113,11 @@ Public Class EditMovie
         'set cover if exists
         If My.Computer.FileSystem.FileExists(Database.DataPath & CoverPath) = True Then
             ' The cover is read through a stream that is closed right away, so this form does not
-            ' keep the file open. Save and Browse later rename, delete or overwrite cover files.
-            Dim fs As New System.IO.FileStream(Database.DataPath & CoverPath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            PictureBox1.Image = System.Drawing.Image.FromStream(fs)
-            fs.Close()
+            ' keep the file open. Save and Browse later rename, delete or overwrite cover files. An
+            ' image read from a stream needs that stream while it lives, so a copy is shown.
+            Using fs As New System.IO.FileStream(Database.DataPath & CoverPath, System.IO.FileMode.Open, System.IO.FileAccess.Read), Picture As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                PictureBox1.Image = New System.Drawing.Bitmap(Picture)
+            End Using
 
 
         Else
@@ -446,9 +447,9 @@ Public Class EditMovie
             'SHow the new image
             Application.DoEvents()
 
-            Dim fs As New System.IO.FileStream(Database.DataPath & CoverPath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            PictureBox1.Image = System.Drawing.Image.FromStream(fs)
-            fs.Close()
+            Using fs As New System.IO.FileStream(Database.DataPath & CoverPath, System.IO.FileMode.Open, System.IO.FileAccess.Read), Picture As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                PictureBox1.Image = New System.Drawing.Bitmap(Picture)
+            End Using
             ' Clearing NoCover makes Save rename the staged file.
             NoCover = False
         End If

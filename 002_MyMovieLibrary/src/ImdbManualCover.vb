@@ -92,18 +92,19 @@ Public Class ImdbManualCover
             Application.DoEvents()
             ' CoverLocation is relative to Database.DataPath.
             Dim CoverLocation As String = IMDB.GetMovieCover("/" & OutCoverURL)
+            ' The screen shows a copy: an image read from a stream needs that stream while it lives.
             If InModule = "Edit" Then
-                Dim fs1 As New FileStream(Database.DataPath & CoverLocation, FileMode.Open, FileAccess.Read)
-                EditMovie.PictureBox1.Image = Image.FromStream(fs1)
-                fs1.Close()
+                Using fs1 As New FileStream(Database.DataPath & CoverLocation, FileMode.Open, FileAccess.Read), Picture As Image = Image.FromStream(fs1)
+                    EditMovie.PictureBox1.Image = New Bitmap(Picture)
+                End Using
                 EditMovie.NoCover = False
                 EditMovie.CoverPath = CoverLocation
             End If
 
             If InModule = "Add" Then
-                Dim fs1 As New FileStream(Database.DataPath & CoverLocation, FileMode.Open, FileAccess.Read)
-                AddMovie.PictureBox1.Image = Image.FromStream(fs1)
-                fs1.Close()
+                Using fs1 As New FileStream(Database.DataPath & CoverLocation, FileMode.Open, FileAccess.Read), Picture As Image = Image.FromStream(fs1)
+                    AddMovie.PictureBox1.Image = New Bitmap(Picture)
+                End Using
                 AddMovie.NoCover = False
                 AddMovie.CoverPath = CoverLocation
             End If

@@ -382,10 +382,11 @@ Partial Public Class Main
 
                 ' Loading through a stream that is closed right afterwards means the cover file is
                 ' not left open for as long as the image is shown, as it would be with
-                ' Image.FromFile.
-                Dim fs As New FileStream(Database.DataPath & CoverID, FileMode.Open, FileAccess.Read) 'Create a filestream for the cover
-                PictureBox1.Image = Image.FromStream(fs)
-                fs.Close()
+                ' Image.FromFile. An image read from a stream needs that stream while it lives, so
+                ' a copy is shown.
+                Using fs As New FileStream(Database.DataPath & CoverID, FileMode.Open, FileAccess.Read), Picture As Image = Image.FromStream(fs) 'Create a filestream for the cover
+                    PictureBox1.Image = New Bitmap(Picture)
+                End Using
 
             Else
                 ' A CoverID whose file no longer exists falls back to the built-in cover, the same

@@ -443,9 +443,10 @@ Public Class Rent
             ' The stored cover name is relative to Database.DataPath. A missing file falls back to
             ' the built-in cover.
             If My.Computer.FileSystem.FileExists(Database.DataPath & pic) Then
-                Dim sr As New System.IO.FileStream(Database.DataPath & pic, IO.FileMode.Open, IO.FileAccess.Read)
-                Me.PictureBox1.Image = Image.FromStream(sr)
-                sr.Close()
+                ' A copy is shown: an image read from a stream needs that stream while it lives.
+                Using sr As New System.IO.FileStream(Database.DataPath & pic, IO.FileMode.Open, IO.FileAccess.Read), Picture As Image = Image.FromStream(sr)
+                    Me.PictureBox1.Image = New Bitmap(Picture)
+                End Using
             Else
                 Me.PictureBox1.Image = My.Resources.cover
             End If
