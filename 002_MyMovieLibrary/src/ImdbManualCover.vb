@@ -51,7 +51,9 @@ Public Class ImdbManualCover
                 bm.Dispose()
 
             Catch ex As Exception
-
+                ' A thumbnail that fails to download or load shows the blank cover, so image n
+                ' stays with ListOfThumbURL(n).
+                ThumbnailList.Images.Add(My.Resources.cover2)
             End Try
         Next
 
@@ -75,7 +77,9 @@ Public Class ImdbManualCover
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        EditMovie.GroupEditCover.ValuesSecondary.Heading = EditMovie.OldDesc
+        If InModule = "Edit" Then
+            EditMovie.GroupEditCover.ValuesSecondary.Heading = EditMovie.OldDesc
+        End If
         Me.Close()
     End Sub
 
