@@ -50,12 +50,12 @@ Partial Public Class Main
 
                 ' Convert.ToDecimal parses with the current culture. Where the decimal separator
                 ' is a dot, a comma counts as a group separator, so a stored "7,5" would become
-                ' 75. Swapping the comma for a dot makes it 7.5. With any other separator the
-                ' stored text is passed through unchanged.
+                ' 75. Swapping the comma for a dot makes it 7.5. With any other separator a dot,
+                ' as in a stored "7.5", is swapped for that separator the same way.
                 If DecSep = "." Then
                     dblS = Me.LibraryDataSet.Movies.Rows.Item(DatasetRowID).Item(5).ToString.Replace(",", ".")
                 Else
-                    dblS = Me.LibraryDataSet.Movies.Rows.Item(DatasetRowID).Item(5).ToString
+                    dblS = Me.LibraryDataSet.Movies.Rows.Item(DatasetRowID).Item(5).ToString.Replace(".", DecSep)
                 End If
 
                 Dim dblS2 As Decimal = Convert.ToDecimal(dblS) 'Convert the value of column rating to Decimal
@@ -66,7 +66,7 @@ Partial Public Class Main
 
                 'Display the rating image
 
-                If dblS2 = 0 Then
+                If dblS2 < 0.5 Then
                     pbR1.Image = My.Resources.rating0
                     pbR2.Image = My.Resources.rating0
                     pbR3.Image = My.Resources.rating0

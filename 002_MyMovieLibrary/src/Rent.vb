@@ -141,13 +141,13 @@ Public Class Rent
         If (Not Main.LibraryDataSet.Movies.Rows(DatasetRowID).Item(5).Equals(DBNull.Value)) Then
             If IsNumeric(Main.LibraryDataSet.Movies.Rows(DatasetRowID).Item(5)) Then
                 ' With "." as the culture's decimal separator, a stored "7,5" becomes "7.5" and
-                ' converts to 7.5. Under other separators the stored text is converted unchanged.
+                ' converts to 7.5. Under other separators a stored "7.5" gets that separator.
                 Dim sPoint As Char = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
                 Dim ratingString As String
                 If sPoint = "." Then
                     ratingString = Main.LibraryDataSet.Movies.Rows(DatasetRowID).Item(5).ToString.Replace(",", ".")
                 Else
-                    ratingString = Main.LibraryDataSet.Movies.Rows(DatasetRowID).Item(5).ToString
+                    ratingString = Main.LibraryDataSet.Movies.Rows(DatasetRowID).Item(5).ToString.Replace(".", sPoint)
                 End If
                 Dim rateing As Decimal
                 rateing = Convert.ToDecimal(ratingString)
