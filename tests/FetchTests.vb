@@ -140,6 +140,23 @@ Public Class FetchTests
     End Sub
 
     ''' <summary>
+    ''' AddMovie without a connection: the search says so and finds nothing, and the window's thread
+    ''' goes on - its next pause (Export and Import pause on it) does not throw.
+    ''' </summary>
+    <Fact>
+    Public Sub AddMovieSearchWithoutConnectionSaysSo()
+        Main.ProxyURL = "127.0.0.1:1" ' nothing listens there
+        My_Movie_Library.My.MyProject.Forms.AddMovie = Nothing
+        Dim Dialog = My_Movie_Library.My.MyProject.Forms.AddMovie
+        Dialog.Show()
+        Dialog.tbAddMovie.Text = "Harbor"
+        Assert.Equal({"No internet connection"}, Answering(DialogResult.OK, Sub() Dialog.btnSearch.PerformClick()))
+        Assert.Equal(0, Dialog.lbResults.Items.Count)
+        Threading.Thread.Sleep(1)
+        Dialog.Close()
+    End Sub
+
+    ''' <summary>
     ''' AddFolder: the files of a movie folder are searched by their names (one without a poster),
     ''' Get info adds both to the library and tells so in a message.
     ''' </summary>

@@ -45,10 +45,6 @@ Module IMDB
             If HTMLSource = "" Then
                 If iv = 3 Then
                     MessageBox.Show("Failed to connect to the internet. Please check your connection. If you need to use a proxy server to connect to the internet, you can specify this under Settings - Proxy.", "No internet connection", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    ' Interrupt on the current thread makes its next blocking wait, sleep or join
-                    ' throw ThreadInterruptedException. The function itself still returns the
-                    ' empty string.
-                    System.Threading.Thread.CurrentThread.Interrupt()
                 End If
             Else
                 ' Setting iv to 4 ends the loop after a successful download, because Next raises
