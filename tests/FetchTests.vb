@@ -171,6 +171,11 @@ Public Class FetchTests
         Dialog.Show()
         Assert.Equal(2, Dialog.dgFilelist.Rows.Count)
 
+        ' Cancelled at once, the search gives the buttons back when its lookup has ended
+        Dialog.btnSearch.PerformClick()
+        Dialog.btnCancelDownload.PerformClick()
+        Dialog.btnSearch.PerformClick()
+        WaitUntil(Function() Dialog.PanelButtons.Visible)
         Dialog.btnSearch.PerformClick()
         WaitUntil(Function() Dialog.btnGetInfo.Enabled)
         Dim Found As New Dictionary(Of String, String)

@@ -795,7 +795,8 @@ Public Class AddFolder
 
     Private Sub btnCancelDownload_Click(sender As System.Object, e As System.EventArgs) Handles btnCancelDownload.Click
         ' CancelAsync only sets a request that the worker reads before its next row. The buttons
-        ' come back at once while the current lookup may still be running.
+        ' come back (after Get info the dialog closes) in the worker's completed handler, once
+        ' the current lookup has ended.
         If bkwSearch.IsBusy Then
             bkwSearch.CancelAsync()
         End If
@@ -803,8 +804,6 @@ Public Class AddFolder
             bkwGetInfo.CancelAsync()
         End If
         btnCancelDownload.Hide()
-        ProgressBar1.Hide()
-        PanelButtons.Show()
     End Sub
 
     Private Sub dgFilelist_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgFilelist.CellDoubleClick
