@@ -495,6 +495,9 @@ Public Class AddFolder
     'Datagridview_CellClick
     'Handles all clicks on cells in Datagridview
     Private Sub dgFilelist_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgFilelist.CellClick
+        ' Header clicks arrive with RowIndex -1.
+        If e.RowIndex < 0 Then Exit Sub
+
         'Button in IMDB column clickd - Manual search
         If e.ColumnIndex = 4 Then
             'Show Manualsearch
@@ -807,6 +810,7 @@ Public Class AddFolder
     End Sub
 
     Private Sub dgFilelist_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgFilelist.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If dgFilelist.Rows(e.RowIndex).Cells(0).Value = False Then
             dgFilelist.Rows(e.RowIndex).Cells(0).Value = True
         Else
