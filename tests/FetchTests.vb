@@ -202,6 +202,44 @@ Public Class FetchTests
     End Sub
 
     ''' <summary>
+    ''' AddFolder: movies removed from the list, checked or unchecked, join those excluded before, in
+    ''' the setting and in the next scan of the folders.
+    ''' </summary>
+    <Fact>
+    Public Sub AddFolderRemovedMoviesJoinTheExcludedOnes()
+        Dim Movies As String = Directory.CreateDirectory(Path.Combine(My_Movie_Library.Database.DataPath, "movies")).FullName
+        Dim Empty As String = Directory.CreateDirectory(Path.Combine(My_Movie_Library.Database.DataPath, "empty")).FullName
+        For Each Name In {"A.avi", "B.avi", "C.avi"}
+            File.WriteAllText(Path.Combine(Movies, Name), "")
+        Next
+        SetSetting("MovieFolders", Movies & ";" & Empty)
+        SetSetting("MoviesToExclude", Path.Combine(Movies, "C.avi"))
+        My_Movie_Library.My.MyProject.Forms.AddFolder = Nothing
+        Dim Dialog = My_Movie_Library.My.MyProject.Forms.AddFolder
+        Dialog.Show()
+        For Each Row As DataGridViewRow In Dialog.dgFilelist.Rows
+            If Row.Cells(1).Value = "A.avi" Then Row.Cells(0).Value = False
+        Next
+
+        Answering(DialogResult.Yes, Sub() Dialog.btnRemoveChecked.GetType().GetMethod("PerformExecute", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.btnRemoveChecked, Nothing))
+        Dim Excluded As String = Main.ReadFromSettingsDatabase("MoviesToExclude", "")
+        Assert.Contains(Path.Combine(Movies, "C.avi"), Excluded.Split(";"))
+        Assert.Contains(Path.Combine(Movies, "B.avi"), Excluded.Split(";"))
+        Answering(DialogResult.Yes, Sub() Dialog.btnRemoveUnchecked.GetType().GetMethod("PerformExecute", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.btnRemoveUnchecked, Nothing))
+        Excluded = Main.ReadFromSettingsDatabase("MoviesToExclude", "")
+        Assert.Contains(Path.Combine(Movies, "B.avi"), Excluded.Split(";"))
+
+        ' Removing the empty folder scans the other again
+        Dialog.lbFolderlist.SetSelected(1, True)
+        Answering(DialogResult.Yes, Sub() Dialog.btnRemoveFolder.PerformClick())
+        Assert.Equal(3, Dialog.dgFilelist.Rows.Count)
+        For Each Row As DataGridViewRow In Dialog.dgFilelist.Rows
+            Assert.Equal("File excluded", Row.Cells(3).Value)
+        Next
+        Dialog.Close()
+    End Sub
+
+    ''' <summary>
     ''' FindIMDBid finds the id of a movie that has none and saves it; asked whether to update the
     ''' movie's information, Yes opens UpdateMovies on it, which fetches the fields and the poster.
     ''' </summary>

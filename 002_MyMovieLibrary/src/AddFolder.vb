@@ -579,15 +579,16 @@ Public Class AddFolder
             Dim MoviesToRemove As String = ""
             For i = dgFilelist.Rows.Count - 1 To 0 Step -1
                 If dgFilelist.Rows(i).Cells(0).Value = True And Not dgFilelist.Rows(i).IsNewRow Then
-                    ' Paths are joined with a leading ";", which is cut off before saving. Because
-                    ' the loop runs backwards, removing rows holding paths A then B gives ";B;A"
-                    ' and "B;A" is saved.
+                    ' Paths are joined with a leading ";", which is cut off before those not yet
+                    ' excluded join the exclusions. Because the loop runs backwards, removing rows
+                    ' holding paths A then B gives ";B;A", and B then A are excluded.
                     MoviesToRemove = MoviesToRemove & ";" & dgFilelist.Rows(i).Cells(6).Value
                     dgFilelist.Rows.RemoveAt(i)
                 End If
             Next
             If MoviesToRemove <> "" Then
-                Main.WriteToSettingsDatabase("MoviesToExclude", MoviesToRemove.Remove(0, 1))
+                MoviesToExclude.AddRange(MoviesToRemove.Remove(0, 1).Split(";").Except(MoviesToExclude).ToList)
+                Main.WriteToSettingsDatabase("MoviesToExclude", String.Join(";", MoviesToExclude))
             End If
         End If
         btnGetInfoEnabledState()
@@ -618,7 +619,8 @@ Public Class AddFolder
                 End If
             Next
             If MoviesToRemove <> "" Then
-                Main.WriteToSettingsDatabase("MoviesToExclude", MoviesToRemove.Remove(0, 1))
+                MoviesToExclude.AddRange(MoviesToRemove.Remove(0, 1).Split(";").Except(MoviesToExclude).ToList)
+                Main.WriteToSettingsDatabase("MoviesToExclude", String.Join(";", MoviesToExclude))
             End If
         End If
         btnGetInfoEnabledState()
