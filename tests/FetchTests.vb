@@ -165,10 +165,16 @@ Public Class FetchTests
         Dim Movies As String = Directory.CreateDirectory(Path.Combine(My_Movie_Library.Database.DataPath, "movies")).FullName
         File.WriteAllText(Path.Combine(Movies, "Copper.Sky.Express.2016.avi"), "")
         File.WriteAllText(Path.Combine(Movies, "Midnight.Orchard.mkv"), "")
-        SetSetting("MovieFolders", Movies)
+        Dim Other As String = Directory.CreateDirectory(Path.Combine(My_Movie_Library.Database.DataPath, "other")).FullName
+        File.WriteAllText(Path.Combine(Other, "The.Quiet.Lantern.avi"), "")
+        SetSetting("MovieFolders", Movies & ";" & Other)
         My_Movie_Library.My.MyProject.Forms.AddFolder = Nothing
         Dim Dialog = My_Movie_Library.My.MyProject.Forms.AddFolder
         Dialog.Show()
+        Assert.Equal(3, Dialog.dgFilelist.Rows.Count)
+        ' A folder removed takes its movie out of the list
+        Dialog.lbFolderlist.SetSelected(1, True)
+        Answering(DialogResult.Yes, Sub() Dialog.btnRemoveFolder.PerformClick())
         Assert.Equal(2, Dialog.dgFilelist.Rows.Count)
 
         ' Cancelled at once, the search gives the buttons back when its lookup has ended

@@ -649,6 +649,12 @@ Public Class AddFolder
             ' skipping any.
             For i = lbFolderlist.Items.Count - 1 To 0 Step -1
                 If lbFolderlist.GetSelected(i) = True Then
+                    ' The folder's movie rows go with it; a row that another listed folder also
+                    ' holds comes back with the scan below.
+                    Dim Folder As String = lbFolderlist.Items(i).ToString.Replace(" (including subfolders)", "").TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
+                    For k = dgFilelist.Rows.Count - 1 To 0 Step -1
+                        If dgFilelist.Rows(k).Cells(6).Value.StartsWith(Folder) Then dgFilelist.Rows.RemoveAt(k)
+                    Next
                     lbFolderlist.Items.RemoveAt(i)
                 End If
             Next
