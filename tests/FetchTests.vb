@@ -182,8 +182,11 @@ Public Class FetchTests
         Dialog.btnCancelDownload.PerformClick()
         Dialog.btnSearch.PerformClick()
         WaitUntil(Function() Dialog.PanelButtons.Visible)
+        Dim OffThread As Boolean ' the worker's results reach the grid on the window's thread
+        AddHandler Dialog.dgFilelist.CellValueChanged, Sub() OffThread = OffThread Or Dialog.InvokeRequired
         Dialog.btnSearch.PerformClick()
         WaitUntil(Function() Dialog.btnGetInfo.Enabled)
+        Assert.False(OffThread)
         Dim Found As New Dictionary(Of String, String)
         For Each Row As DataGridViewRow In Dialog.dgFilelist.Rows
             Found(Row.Cells(1).Value) = Row.Cells(3).Value & " " & Row.Cells(5).Value

@@ -430,8 +430,13 @@ Public Class AddFolder
     '=====================================================
     'GetMovieInformation
     Public Sub GetMovieInformation(ByVal IMDBid As String, ByVal MovieName As String, ByVal Filepath As String, ByVal Media As String)
-        GroupMovieList.ValuesSecondary.Heading = "Downloading information about '" & MovieName & "'..."
-        Application.DoEvents()
+        ' This runs on the Get info worker, so the heading and the message pumping are done on the
+        ' UI thread, through Invoke.
+        Invoke(New MethodInvoker(
+            Sub()
+                GroupMovieList.ValuesSecondary.Heading = "Downloading information about '" & MovieName & "'..."
+                Application.DoEvents()
+            End Sub))
 
         Dim IMDBStr As New List(Of String)
         Dim Directors As String
@@ -455,7 +460,7 @@ Public Class AddFolder
         Writers = IMDBStr(5)
         Directors = IMDBStr(6)
         Duration = IMDBStr(9)
-        Application.DoEvents()
+        Invoke(New MethodInvoker(AddressOf Application.DoEvents))
 
         'Get cover
         Dim CoverPath As String
@@ -468,7 +473,7 @@ Public Class AddFolder
             NoCover = False
             Me.CoverPath = CoverPath
         End If
-        Application.DoEvents()
+        Invoke(New MethodInvoker(AddressOf Application.DoEvents))
 
         'Store new rows
         NewName.Add(Name)
@@ -488,7 +493,7 @@ Public Class AddFolder
 
         'Update progress bar+
         bkwGetInfo.ReportProgress(0)
-        Application.DoEvents()
+        Invoke(New MethodInvoker(AddressOf Application.DoEvents))
     End Sub
 
     '=====================================================
@@ -686,37 +691,50 @@ Public Class AddFolder
 
         For i = 0 To dgFilelist.Rows.Count - 1
             ' Cancellation is checked once per row, so a lookup that has already started runs to
-            ' its end.
-            If Not bkwSearch.CancellationPending AndAlso dgFilelist.Rows(i).Cells(0).Value = True Then
-                Dim SearchFor As String = dgFilelist.Rows(i).Cells(2).Value
-                GroupMovieList.ValuesSecondary.Heading = "Searching for '" & SearchFor & "' on IMDB..."
-                Application.DoEvents()
+            ' its end. The grid and the heading belong to the UI thread, so the worker reads and
+            ' writes them there, through Invoke, on the row it took.
+            Dim Index As Integer = i
+            Dim Row As DataGridViewRow = Nothing
+            Dim SearchFor As String = Nothing
+            Invoke(New MethodInvoker(
+                Sub()
+                    If Not bkwSearch.CancellationPending AndAlso dgFilelist.Rows(Index).Cells(0).Value = True Then
+                        Row = dgFilelist.Rows(Index)
+                        SearchFor = Row.Cells(2).Value
+                        GroupMovieList.ValuesSecondary.Heading = "Searching for '" & SearchFor & "' on IMDB..."
+                        Application.DoEvents()
+                    End If
+                End Sub))
+            If Row IsNot Nothing Then
                 Dim IMDBSearchResult(,) As String = IMDB.SearchForMovies(SearchFor)
 
-                ' Length counts every cell of the two-dimensional result, so any result with at
-                ' least two cells is treated as found.
-                If IMDBSearchResult.Length > 1 Then
-                    ' "ResultPage" means the search landed on a list of results. In that case cell
-                    ' (0,1) is passed on and the id and title come from positions 7, 0 and 1 of
-                    ' the returned list.
-                    If IMDBSearchResult(0, 0) = "ResultPage" Then
-                        'Load page to handle multiple results
-                        Dim MovieInfo As New List(Of String)
-                        MovieInfo = IMDB.GetMovieInformation(1, IMDBSearchResult(0, 1))
+                Invoke(New MethodInvoker(
+                    Sub()
+                        ' Length counts every cell of the two-dimensional result, so any result with
+                        ' at least two cells is treated as found.
+                        If IMDBSearchResult.Length > 1 Then
+                            ' "ResultPage" means the search landed on a list of results. In that case
+                            ' cell (0,1) is passed on and the id and title come from positions 7, 0
+                            ' and 1 of the returned list.
+                            If IMDBSearchResult(0, 0) = "ResultPage" Then
+                                'Load page to handle multiple results
+                                Dim MovieInfo As New List(Of String)
+                                MovieInfo = IMDB.GetMovieInformation(1, IMDBSearchResult(0, 1))
 
-                        dgFilelist.Rows(i).Cells(5).Value = MovieInfo(7)
-                        dgFilelist.Rows(i).Cells(3).Value = MovieInfo(0) & " (" & MovieInfo(1) & ")"
-                    Else
-                        'Result page is the Move page. No multiple results
-                        dgFilelist.Rows(i).Cells(5).Value = IMDBSearchResult(0, 0)
-                        dgFilelist.Rows(i).Cells(3).Value = IMDBSearchResult(0, 1)
-                    End If
-                Else
-                    'Movie not found
-                    dgFilelist.Rows(i).Cells(3).Value = "Movie not found!"
-                    dgFilelist.Rows(i).Cells(3).Style.BackColor = Color.DarkRed
-                    dgFilelist.Rows(i).Cells(3).Style.ForeColor = Color.White
-                End If
+                                Row.Cells(5).Value = MovieInfo(7)
+                                Row.Cells(3).Value = MovieInfo(0) & " (" & MovieInfo(1) & ")"
+                            Else
+                                'Result page is the Move page. No multiple results
+                                Row.Cells(5).Value = IMDBSearchResult(0, 0)
+                                Row.Cells(3).Value = IMDBSearchResult(0, 1)
+                            End If
+                        Else
+                            'Movie not found
+                            Row.Cells(3).Value = "Movie not found!"
+                            Row.Cells(3).Style.BackColor = Color.DarkRed
+                            Row.Cells(3).Style.ForeColor = Color.White
+                        End If
+                    End Sub))
 
                 bkwSearch.ReportProgress(0)
             End If
