@@ -261,8 +261,11 @@ Public Class FetchTests
         Dim Finder = My_Movie_Library.My.MyProject.Forms.FindIMDBid
         Finder.Show()
         Assert.Equal(2, Finder.dgMovieList.Rows.Count)
+        Dim OffThread As Boolean ' the worker's results reach the grid on the window's thread
+        AddHandler Finder.dgMovieList.CellValueChanged, Sub() OffThread = OffThread Or Finder.InvokeRequired
         Finder.btnSearch.PerformClick()
         WaitUntil(Function() Finder.PanelButtons.Visible)
+        Assert.False(OffThread)
         Assert.Equal("The Quiet Lantern (2020)", Finder.dgMovieList.Rows(0).Cells(3).Value)
         Assert.Equal("Movie not found!", Finder.dgMovieList.Rows(1).Cells(3).Value)
         ' The one not found is removed: unchecked, then "Remove unchecked"

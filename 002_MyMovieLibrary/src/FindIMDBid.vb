@@ -99,54 +99,68 @@ Public Class FindIMDBid
 
     ''' <summary>
     ''' Searches each checked row by the text in column 2, which is the title plus "(year)" built on
-    ''' load. Cancellation is checked once per row, so rows after a cancel keep "Pending..".
+    ''' load. Cancellation is checked once per row, so rows after a cancel keep "Pending..". The grid
+    ''' and the heading belong to the UI thread, so they are read and written there, through Invoke,
+    ''' on the row taken.
     ''' </summary>
     Private Sub bkwSearch_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bkwSearch.DoWork
 
         For i = 0 To dgMovieList.Rows.Count - 1
 
-            If Not bkwSearch.CancellationPending Then
+            Dim Index As Integer = i
+            Dim Row As DataGridViewRow = Nothing
+            Dim SearchFor As String = Nothing
+            Invoke(New MethodInvoker(
+                Sub()
+                    If Not bkwSearch.CancellationPending Then
 
-                If dgMovieList.Rows(i).Cells(0).Value = True Then
+                        If dgMovieList.Rows(Index).Cells(0).Value = True Then
 
-                    Dim SearchFor As String
-                    SearchFor = dgMovieList.Rows(i).Cells(2).Value
+                            Row = dgMovieList.Rows(Index)
+                            SearchFor = Row.Cells(2).Value
 
-                    GroupMovieList.ValuesSecondary.Heading = "Searching for '" & SearchFor & "' on IMDB..."
-                    Application.DoEvents()
-
-                    Dim MovieSearchList(,) As String
-                    MovieSearchList = IMDB.SearchForMovies(SearchFor)
-
-                    ' A result array with more than one element counts as a hit. Only the first
-                    ' result row is used.
-                    If MovieSearchList.Length > 1 Then
-
-                        ' Here element (0, 1) is passed to GetMovieInformation. Entry 7 of its
-                        ' list becomes the hidden ID, and entries 0 and 1 form the shown "x (y)"
-                        ' text.
-                        If MovieSearchList(0, 0) = "ResultPage" Then
-
-                            Dim ListIMDB As New List(Of String)
-                            ListIMDB = IMDB.GetMovieInformation(1, MovieSearchList(0, 1))
-
-                            dgMovieList.Rows(i).Cells(5).Value = ListIMDB(7) ' Update the IMDbid value
-                            dgMovieList.Rows(i).Cells(3).Value = ListIMDB(0) & " (" & ListIMDB(1) & ")" ' Update the text
-                        Else
-                            dgMovieList.Rows(i).Cells(5).Value = MovieSearchList(0, 0) ' Update the IMDbid value
-                            dgMovieList.Rows(i).Cells(3).Value = MovieSearchList(0, 1) ' Update the text
+                            GroupMovieList.ValuesSecondary.Heading = "Searching for '" & SearchFor & "' on IMDB..."
+                            Application.DoEvents()
                         End If
-
-                    Else
-                        dgMovieList.Rows(i).Cells(3).Value = "Movie not found!"
-                        dgMovieList.Rows(i).Cells(3).Style.BackColor = Color.DarkRed
-                        dgMovieList.Rows(i).Cells(3).Style.ForeColor = Color.White
                     End If
+                End Sub))
 
-                    ' The percentage is ignored. The handler adds one per searched row, so the bar
-                    ' ends at the ChkCount set in btnSearch_Click.
-                    bkwSearch.ReportProgress(0)
-                End If
+            If Row IsNot Nothing Then
+
+                Dim MovieSearchList(,) As String
+                MovieSearchList = IMDB.SearchForMovies(SearchFor)
+
+                Invoke(New MethodInvoker(
+                    Sub()
+                        ' A result array with more than one element counts as a hit. Only the
+                        ' first result row is used.
+                        If MovieSearchList.Length > 1 Then
+
+                            ' Here element (0, 1) is passed to GetMovieInformation. Entry 7 of its
+                            ' list becomes the hidden ID, and entries 0 and 1 form the shown
+                            ' "x (y)" text.
+                            If MovieSearchList(0, 0) = "ResultPage" Then
+
+                                Dim ListIMDB As New List(Of String)
+                                ListIMDB = IMDB.GetMovieInformation(1, MovieSearchList(0, 1))
+
+                                Row.Cells(5).Value = ListIMDB(7) ' Update the IMDbid value
+                                Row.Cells(3).Value = ListIMDB(0) & " (" & ListIMDB(1) & ")" ' Update the text
+                            Else
+                                Row.Cells(5).Value = MovieSearchList(0, 0) ' Update the IMDbid value
+                                Row.Cells(3).Value = MovieSearchList(0, 1) ' Update the text
+                            End If
+
+                        Else
+                            Row.Cells(3).Value = "Movie not found!"
+                            Row.Cells(3).Style.BackColor = Color.DarkRed
+                            Row.Cells(3).Style.ForeColor = Color.White
+                        End If
+                    End Sub))
+
+                ' The percentage is ignored. The handler adds one per searched row, so the bar
+                ' ends at the ChkCount set in btnSearch_Click.
+                bkwSearch.ReportProgress(0)
             End If
         Next
 
