@@ -263,6 +263,11 @@ Public Class FetchTests
         Assert.Equal(2, Finder.dgMovieList.Rows.Count)
         Dim OffThread As Boolean ' the worker's results reach the grid on the window's thread
         AddHandler Finder.dgMovieList.CellValueChanged, Sub() OffThread = OffThread Or Finder.InvokeRequired
+        ' Cancelled at once, the search gives the buttons back when its lookup has ended
+        Finder.btnSearch.PerformClick()
+        Finder.btnCancelDownload.PerformClick()
+        Finder.btnSearch.PerformClick()
+        WaitUntil(Function() Finder.PanelButtons.Visible)
         Finder.btnSearch.PerformClick()
         WaitUntil(Function() Finder.PanelButtons.Visible)
         Assert.False(OffThread)

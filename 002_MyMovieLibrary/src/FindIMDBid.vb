@@ -212,11 +212,13 @@ Public Class FindIMDBid
 
     ''' <summary>
     ''' CancelAsync only sets a flag. The worker stops before its next row, and RunWorkerCompleted
-    ''' then runs btnGetInfoEnabledState.
+    ''' then runs btnGetInfoEnabledState and brings the buttons back. Only without a running search
+    ''' (as while saving) are they brought back here.
     ''' </summary>
     Private Sub btnCancelDownload_Click(sender As Object, e As EventArgs) Handles btnCancelDownload.Click
         If bkwSearch.IsBusy Then bkwSearch.CancelAsync()
         btnCancelDownload.Hide()
+        If bkwSearch.IsBusy Then Exit Sub
         ProgressBar1.Hide()
         PanelButtons.Show()
     End Sub
