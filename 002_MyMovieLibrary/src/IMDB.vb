@@ -217,6 +217,9 @@ Module IMDB
 
         Dim KeyWordChanged As String = Keyword
 
+        KeyWordChanged = KeyWordChanged.Replace("%", "%25")
+        KeyWordChanged = KeyWordChanged.Replace("+", "%2B")
+        KeyWordChanged = KeyWordChanged.Replace("#", "%23")
         KeyWordChanged = KeyWordChanged.Replace(" ", "+")
         KeyWordChanged = KeyWordChanged.Replace("&", "%26")
         KeyWordChanged = KeyWordChanged.Replace("!", "%21")
@@ -225,8 +228,8 @@ Module IMDB
         KeyWordChanged = KeyWordChanged.Replace(")", "%29")
         KeyWordChanged = KeyWordChanged.Replace("@", "%40")
         KeyWordChanged = KeyWordChanged.Replace("$", "%24")
-        ' Only the characters above are escaped. Others, such as "%", "#" or "+", go into the
-        ' query as typed.
+        ' Only the characters above are escaped, "%" first so that the escapes added after it
+        ' stay as they are. Others go into the query as typed.
         HTMLSource = LoadBrowserAndWait("http://www.imdb.com/find?s=all&q=" & KeyWordChanged)
 
         If HTMLSource.Contains("<title>Find - IMDb</title>") Then
@@ -891,9 +894,11 @@ Module IMDB
                     For Each ImageTag In ListOfTags
                         TempString = ImageTag
                         ' The thumbnail URL runs from src=" through the first ".jpg". The full URL
-                        ' starts one character past href=" and ends at the next quote.
-                        ThumbURLs.Add(TempString.Substring(TempString.IndexOf("src=""") + 5, TempString.IndexOf(".jpg") + 4 - TempString.IndexOf("src=""") - 5))
+                        ' starts one character past href=" and ends at the next quote. Both are cut
+                        ' out before either is kept, so the two lists stay paired.
+                        Dim ThumbURL As String = TempString.Substring(TempString.IndexOf("src=""") + 5, TempString.IndexOf(".jpg") + 4 - TempString.IndexOf("src=""") - 5)
                         FullURLs.Add(TempString.Substring(TempString.IndexOf("href=""") + 7, TempString.IndexOf("""", TempString.IndexOf("href=""") + 7) - TempString.IndexOf("href=""") - 7))
+                        ThumbURLs.Add(ThumbURL)
                     Next
                 Catch
                 Finally
