@@ -196,7 +196,7 @@ Public Class AddFolder
                     'Loops through all formats in FileFormats
                     For Each Format As String In FileFormats
                         'Check all formats with all files in the folder
-                        If Movie.EndsWith(Format) = True Then
+                        If Movie.EndsWith(Format, StringComparison.OrdinalIgnoreCase) = True Then
                             'Add the movie with a correct extention to the final filelist - TmpFileList2
                             TmpFileList2.Add(Movie)
                         End If
