@@ -168,6 +168,7 @@ Public Class FetchTests
         Dim Other As String = Directory.CreateDirectory(Path.Combine(My_Movie_Library.Database.DataPath, "other")).FullName
         File.WriteAllText(Path.Combine(Other, "The.Quiet.Lantern.avi"), "")
         SetSetting("MovieFolders", Movies & ";" & Other)
+        Main.LibraryDataSet.FilenameConversion.Rows.Add(Nothing, Nothing, "-") ' a rule without text to replace is passed over
         My_Movie_Library.My.MyProject.Forms.AddFolder = Nothing
         Dim Dialog = My_Movie_Library.My.MyProject.Forms.AddFolder
         Dialog.Show()

@@ -258,7 +258,8 @@ Public Class AddFolder
                             RefinedFilename(i) = FileListNoPath(i).Remove(FileListNoPath(i).LastIndexOf("."))
                             'Do filename conversions acording to the filename conv table
                             For k = 1 To FileNameConvBefore.Count
-                                RefinedFilename(i) = RefinedFilename(i).Replace(FileNameConvB(k), FileNameConvA(k))
+                                ' A rule with no text to replace is passed over: Replace of "" throws.
+                                If FileNameConvB(k) <> "" Then RefinedFilename(i) = RefinedFilename(i).Replace(FileNameConvB(k), FileNameConvA(k))
                             Next
                         Next
 
