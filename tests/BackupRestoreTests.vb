@@ -26,14 +26,21 @@ Public Class BackupRestoreTests
     ''' <summary>
     ''' Clicks Button on the main window and hands its dialog to Act, which starts the dialog's job;
     ''' the dialog closes itself when done, or is closed after 30 seconds so that the test fails.
+    ''' Restore's Load shows the dialog and pumps messages before it lists the backups under a
+    ''' "Getting list" heading: Act waits for the list.
     ''' </summary>
     Private Sub InDialog(ByVal Button As Button, ByVal Act As Action(Of Form))
-        Using Limit As New Timer With {.Interval = 30000}
+        Using Limit As New Timer With {.Interval = 30000}, Loaded As New Timer With {.Interval = 100}
             WhileDialogOpen(Sub() ClickButton(Main, Button),
                             Sub(Dialog)
                                 AddHandler Limit.Tick, Sub() Dialog.Close()
                                 Limit.Start()
-                                Act(Dialog)
+                                AddHandler Loaded.Tick, Sub()
+                                                            If TypeOf Dialog Is My_Movie_Library.Restore AndAlso DirectCast(Dialog, My_Movie_Library.Restore).GroupRestoreFolder.ValuesSecondary.Heading.StartsWith("Getting list") Then Return
+                                                            Loaded.Stop()
+                                                            Act(Dialog)
+                                                        End Sub
+                                Loaded.Start()
                             End Sub)
         End Using
     End Sub
