@@ -112,4 +112,35 @@ Public Class BackupRestoreTests
         Assert.Equal("Beta", Main.dgMovieList.Rows(1).Cells(2).Value)
         Assert.Equal({1, 2, 3}, File.ReadAllBytes(Path.Combine(Library, "Cover", "1.jpg")))
     End Sub
+
+    ''' <summary>
+    ''' Restoring a file that is no archive, its path typed key by key, reports the failure and
+    ''' leaves the dialog open and the library and covers as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub RestoringAnUnreadableFileKeepsTheLibrary()
+        Dim Broken As String = Path.Combine(Library, "broken.mmlb")
+        File.WriteAllText(Broken, "not an archive")
+        Dim Titles As List(Of String) = Nothing
+
+        InDialog(Main.btnRestore, Sub(Dialog)
+                                      Dim Restore = DirectCast(Dialog, My_Movie_Library.Restore)
+                                      For Each Key As Char In Broken
+                                          Raise(Restore.tbFilepath, GetType(Control), "OnKeyPress", New KeyPressEventArgs(Key))
+                                          Restore.tbFilepath.AppendText(Key)
+                                      Next
+                                      Titles = Answering(DialogResult.Yes, Sub()
+                                                                               Restore.btnAddFolder.PerformClick()
+                                                                               WaitUntil(Function() Restore.btnAddFolder.Enabled OrElse Not Restore.Visible)
+                                                                           End Sub)
+                                      Assert.True(Restore.Visible)
+                                      Restore.btnCancel.PerformClick()
+                                  End Sub)
+
+        Assert.Equal({"Restore backup?", "Restore failed"}, Titles)
+        Dim Stored As New My_Movie_Library.LibraryDataSet.MoviesDataTable()
+        Main.MoviesTableAdapter.Fill(Stored)
+        Assert.Equal(2, Stored.Rows.Count)
+        Assert.Equal({1, 2, 3}, File.ReadAllBytes(Path.Combine(Library, "Cover", "1.jpg")))
+    End Sub
 End Class

@@ -108,10 +108,10 @@ Public Class Restore
     End Sub
 
     ''' <summary>
-    ''' This runs on KeyPress, so typing makes the text box the selection source. The back colour
-    ''' marks which source is active.
+    ''' This runs on TextChanged, so typing makes the text box the selection source, with the whole
+    ''' typed path. The back colour marks which source is active.
     ''' </summary>
-    Private Sub tbFilepath_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbFilepath.KeyPress
+    Private Sub tbFilepath_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbFilepath.TextChanged
         tbFilepath.StateCommon.Back.Color1 = Color.FromKnownColor(KnownColor.GradientActiveCaption)
         SelectedBackup = tbFilepath.Text
         Me.dgBackupList.ClearSelection()
@@ -150,7 +150,11 @@ Public Class Restore
 
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        ' The old database and covers are removed first, so files that are missing from the backup
+        ' The archive is opened before anything is deleted, so one that cannot be read leaves the
+        ' current data in place.
+        Dim zip As ZipFile = ZipFile.Read(SelectedBackup)
+
+        ' The old database and covers are removed next, so files that are missing from the backup
         ' do not survive the restore.
         If My.Computer.FileSystem.FileExists(DataDir & "\Library.mdb") Then
             My.Computer.FileSystem.DeleteFile(DataDir & "\Library.mdb")
@@ -160,7 +164,7 @@ Public Class Restore
             My.Computer.FileSystem.DeleteDirectory((DataDir & "\Cover"), FileIO.DeleteDirectoryOption.DeleteAllContents)
         End If
 
-        Using zip As ZipFile = ZipFile.Read(SelectedBackup)
+        Using zip
             Dim ZipItem As ZipEntry
             For Each ZipItem In zip
                 ' Only entries whose resolved path stays under DataDir are written. Names with
@@ -208,7 +212,14 @@ Public Class Restore
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         'The backgroundworker is finished
-        If Not Me.BackgroundWorker1.CancellationPending Then
+        If e.Error IsNot Nothing Then
+            ' The restore failed: the form stays open, so another backup can be chosen.
+            LoadingCircle1.Active = False
+            Me.PanelProgress.Hide()
+            Me.btnAddFolder.Enabled = True
+            Me.btnCancel.Enabled = True
+            MessageBox.Show("The backup could not be restored: " & e.Error.Message, "Restore failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf Not Me.BackgroundWorker1.CancellationPending Then
             LoadingCircle1.Active = False
             lbStatus.Text = "Backup successfully restored!"
             Application.DoEvents()
