@@ -97,7 +97,8 @@ Public Class BackupRestoreTests
                                       Dim Restore = DirectCast(Dialog, My_Movie_Library.Restore)
                                       Assert.Equal(1, Restore.dgBackupList.Rows.Count)
                                       Assert.Equal("Two movies", Restore.dgBackupList.Rows(0).Cells(1).Value.ToString().Trim())
-                                      Restore.dgBackupList.CurrentCell = Restore.dgBackupList.Rows(0).Cells(0)
+                                      ' Down, and a click on the backup, with nothing selected since the list loaded
+                                      Raise(Restore.dgBackupList, GetType(DataGridView), "OnKeyDown", New KeyEventArgs(Keys.Down))
                                       Raise(Restore.dgBackupList, GetType(DataGridView), "OnCellClick", New DataGridViewCellEventArgs(0, 0))
                                       ' Yes to "Restore backup?"
                                       Answering(DialogResult.Yes, Sub() Restore.btnAddFolder.PerformClick())

@@ -83,7 +83,10 @@ Public Class Restore
     End Sub
 
     Private Sub dgBackupList_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgBackupList.CellClick
-        SelectedRow = dgBackupList.SelectedCells(0).RowIndex
+        ' The clicked row is chosen, also when the click leaves no cell selected. A click on a
+        ' column header (row -1) chooses nothing.
+        If e.RowIndex < 0 Then Exit Sub
+        SelectedRow = e.RowIndex
         Me.dgBackupList.Rows(SelectedRow).Selected = True
         ' Column 3 is the hidden Filepath column, which holds the archive path.
         SelectedBackup = Me.dgBackupList.Rows(SelectedRow).Cells(3).Value
@@ -91,12 +94,13 @@ Public Class Restore
     End Sub
 
     Private Sub dgBackupList_KyePressDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgBackupList.KeyDown
+        ' The grid moves on from its current cell, which stays when the selection is cleared.
         If e.KeyCode = Keys.Down Then
-            SelectedRow = dgBackupList.SelectedCells(0).RowIndex + 1
+            SelectedRow = dgBackupList.CurrentCellAddress.Y + 1
         End If
 
         If e.KeyCode = Keys.Up Then
-            SelectedRow = dgBackupList.SelectedCells(0).RowIndex - 1
+            SelectedRow = dgBackupList.CurrentCellAddress.Y - 1
         End If
 
         ' The bounds check keeps arrow keys on the first or last row from indexing outside Rows.
