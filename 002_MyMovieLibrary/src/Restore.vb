@@ -70,7 +70,7 @@ Public Class Restore
     End Sub
 
     Private Sub btnBrowseFilepath_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowseFilepath.Click
-        Me.OpenFileDialog1.ShowDialog()
+        If Me.OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Me.tbFilepath.Text = Me.OpenFileDialog1.FileName
         tbFilepath.StateCommon.Back.Color1 = Color.FromKnownColor(KnownColor.GradientActiveCaption)
         SelectedBackup = tbFilepath.Text
