@@ -81,6 +81,30 @@ Public Class BackupRestoreTests
     End Sub
 
     ''' <summary>
+    ''' Overwriting an earlier backup when the new archive cannot be made (the library has no Cover
+    ''' folder) reports the error and keeps the dialog open.
+    ''' </summary>
+    <Fact>
+    Public Sub BackupThatFailsOverAnEarlierOneIsReported()
+        BackUp("Earlier")
+        Dim Earlier As String = Directory.GetFiles(Backups)(0)
+        Directory.Delete(Path.Combine(Library, "Cover"), True)
+
+        InDialog(Main.btnBackup, Sub(Dialog)
+                                     Dim Backup = DirectCast(Dialog, My_Movie_Library.Backup)
+                                     Backup.tbFilepath.Text = Earlier
+                                     ' Yes to "File exist"
+                                     Answering(DialogResult.Yes, Sub()
+                                                                     Backup.btnAddFolder.PerformClick()
+                                                                     WaitUntil(Function() Backup.btnAddFolder.Enabled OrElse Not Backup.Visible)
+                                                                 End Sub)
+                                     Assert.True(Backup.Visible)
+                                     Assert.Equal("Error creating backup file!", Backup.lbStatus.Text)
+                                     Backup.btnCancel.PerformClick()
+                                 End Sub)
+    End Sub
+
+    ''' <summary>
     ''' After a backup, a movie renamed, one deleted and a cover removed, restoring the backup chosen
     ''' in the dialog's list brings the rows and the cover back, in the database and the main window.
     ''' </summary>

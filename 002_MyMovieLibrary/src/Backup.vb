@@ -135,9 +135,9 @@ Public Class Backup
 
         LoadingCircle1.Active = False
 
-        ' Success is judged only by a file existing at the chosen path once the worker has
-        ' finished.
-        If My.Computer.FileSystem.FileExists(tbFilepath.Text) = True Then
+        ' Success needs a worker that finished without an error and a file at the chosen path; an
+        ' older file there does not count when the new one could not be written.
+        If e.Error Is Nothing And My.Computer.FileSystem.FileExists(tbFilepath.Text) = True Then
             lbStatus.Text = "Backup successfully created!"
             Application.DoEvents()
             ' Blocks the UI thread for 2 seconds so the message can be read, after DoEvents has
