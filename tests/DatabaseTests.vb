@@ -105,6 +105,30 @@ Public Class DatabaseTests
         Assert.True(Directory.Exists(Path.Combine(DataPath, "Cover")))
     End Sub
 
+    ''' <summary>
+    ''' With the data folder "(current)", the program's folder, resetdatabase empties the library
+    ''' and its covers there and leaves the program's files.
+    ''' </summary>
+    <Fact>
+    Public Sub ResetDatabaseInTheProgramFolderKeepsTheProgramsFiles()
+        NewProgramFolder()
+        File.WriteAllText(Path.Combine(Folder, "Settings.ini"), "<DataPath>(current)")
+        Directory.CreateDirectory(Path.Combine(Folder, "Cover"))
+        File.WriteAllBytes(Path.Combine(Folder, "Cover", "1.jpg"), {1, 2, 3})
+        File.Copy(Path.Combine(Folder, "EmptyLibrary.mdb"), Path.Combine(Folder, "Library.mdb"))
+        FreshMain(Folder).ConnectToDB()
+        My_Movie_Library.Database.AddMovie("Harbor of Glass", "2011", "Drama", "", "7.5", "", "", "tt9000002", "/movies/Harbor.avi", "DVD", "95", "", True)
+
+        Assert.Equal({"All data will be lost! Are you sure?", "Database has been reset."}, RunStartup("resetdatabase"))
+        Assert.True(File.Exists(Path.Combine(Folder, "EmptyLibrary.mdb")))
+        Assert.True(File.Exists(Path.Combine(Folder, "Settings.ini")))
+        Assert.Empty(Directory.GetFiles(Path.Combine(Folder, "Cover")))
+        Dim Main = FreshMain(Folder)
+        Main.ConnectToDB()
+        Assert.Equal(0, Main.LibraryDataSet.Movies.Rows.Count)
+        My_Movie_Library.My.MyProject.Forms.Main = Nothing
+    End Sub
+
     <Fact>
     Public Sub MainKeepsSettingsInLibraryMdb()
         Dim DataPath As String = NewLibrary()

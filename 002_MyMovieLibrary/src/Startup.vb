@@ -79,15 +79,15 @@ Public Class Startup
                 End If
             End If
         Else
-            ' Deletes everything under the data folder, covers included, then recreates the empty
-            ' database and Cover folder.
+            ' Replaces the database with the empty one and deletes the covers. Only these go, not the
+            ' data folder, which can be the program's own folder ("(current)" in Settings.ini).
             If cmd = "resetdatabase" Then
                 Dim myDialogResult As DialogResult
                 myDialogResult = MessageBox.Show("All data will be lost! Are you sure?", "Reset database", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
                 If myDialogResult = Windows.Forms.DialogResult.Yes Then
                     If My.Computer.FileSystem.DirectoryExists(DataPath) Then
-                        My.Computer.FileSystem.DeleteDirectory(DataPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
-                        My.Computer.FileSystem.CopyFile(My.Computer.FileSystem.CurrentDirectory & "\EmptyLibrary.mdb", DataPath & "\Library.mdb")
+                        If My.Computer.FileSystem.DirectoryExists(DataPath & "\Cover") Then My.Computer.FileSystem.DeleteDirectory(DataPath & "\Cover", FileIO.DeleteDirectoryOption.DeleteAllContents)
+                        My.Computer.FileSystem.CopyFile(My.Computer.FileSystem.CurrentDirectory & "\EmptyLibrary.mdb", DataPath & "\Library.mdb", True)
                         My.Computer.FileSystem.CreateDirectory(DataPath & "\Cover")
                     End If
                     MessageBox.Show("Database has been reset.")
