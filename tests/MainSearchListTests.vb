@@ -146,6 +146,50 @@ Public Class MainSearchListTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Manage lists: Remove with no list does nothing; a list added and saved is stored; a list
+    ''' added and removed again before Save is not, and a description cleared in the grid is.
+    ''' </summary>
+    <Fact>
+    Public Sub ManageListsSavesTheGridsLists()
+        Dim Main = ThreeMovies()
+        Try
+            Dim Manage = Sub(Act As Action(Of My_Movie_Library.ManageLists))
+                             Main.ContextListShow.Show(Main, Drawing.Point.Empty)
+                             WhileDialogOpen(Sub() Main.ContextListShow.Items(Main.ContextListShow.Items.Count - 1).PerformClick(), Sub(Dialog) Act(DirectCast(Dialog, My_Movie_Library.ManageLists)))
+                         End Sub
+            Dim AddList = Sub(Lists As My_Movie_Library.ManageLists, Name As String, Description As String)
+                              Lists.btnAddFolder.PerformClick()
+                              Lists.tbAddName.Text = Name
+                              Lists.tbAddDescription.Text = Description
+                              Lists.lbAddOK.PerformClick()
+                          End Sub
+            Manage(Sub(Lists)
+                       Assert.Empty(Answering(DialogResult.Yes, Sub() Lists.btnRemoveFolder.PerformClick()))
+                       AddList(Lists, "Favourites", "Best ones")
+                       Lists.btnAddMovie.PerformClick()
+                   End Sub)
+            Manage(Sub(Lists)
+                       AddList(Lists, "Temp", "")
+                       Lists.dgLists.CurrentCell = Lists.dgLists.Rows(1).Cells(1)
+                       Answering(DialogResult.Yes, Sub() Lists.btnRemoveFolder.PerformClick())
+                       ' Favourites' description emptied in its cell
+                       Lists.dgLists.CurrentCell = Lists.dgLists.Rows(0).Cells(2)
+                       Lists.dgLists.BeginEdit(True)
+                       Lists.dgLists.EditingControl.Text = ""
+                       Lists.dgLists.EndEdit()
+                       Lists.btnAddMovie.PerformClick()
+                   End Sub)
+
+            Dim Stored As New My_Movie_Library.LibraryDataSet.ListsDataTable()
+            Main.ListsTableAdapter.Fill(Stored)
+            Assert.Equal({"Favourites"}, Stored.Rows.Cast(Of Data.DataRow)().Select(Function(Row) Row("Name")))
+            Assert.Equal("", Stored.Rows(0)("Description").ToString())
+        Finally
+            DropWindow()
+        End Try
+    End Sub
+
     ''' <summary>The Select menu shows and hides columns, and ticks all movies or none.</summary>
     <Fact>
     Public Sub SelectMenuShowsColumnsAndTicksMovies()

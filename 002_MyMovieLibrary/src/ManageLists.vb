@@ -24,7 +24,7 @@ Public Class ManageLists
             ID.Value = Main.LibraryDataSet.Lists.Rows(i).Item(0).ToString
             Name.Value = Main.LibraryDataSet.Lists.Rows(i).Item(1).ToString
             Description.Value = Main.LibraryDataSet.Lists.Rows(i).Item(2).ToString
-            ' The status cell starts empty. Save reads it for every row that is not "new".
+            ' The status cell starts empty. Save reads it for every row.
             Description2.Value = ""
 
             row.Cells.Add(ID)
@@ -43,8 +43,8 @@ Public Class ManageLists
         Dim Name As New DataGridViewTextBoxCell
         Dim Description As New DataGridViewTextBoxCell
 
-        ' "new" stands in for an ID the database has not given yet. Save checks for it before
-        ' reading the status cell.
+        ' "new" stands in for an ID the database has not given yet. Save checks for it first, then
+        ' for "del" in the status cell.
         ID.Value = "new"
         Name.Value = tbAddName.Text
         Description.Value = tbAddDescription.Text
@@ -77,6 +77,8 @@ Public Class ManageLists
     End Sub
 
     Private Sub btnRemoveFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnRemoveFolder.Click
+        ' With no list in the grid, or none selected, there is nothing to remove.
+        If dgLists.SelectedCells.Count = 0 Then Exit Sub
         Dim dlg As DialogResult = MessageBox.Show("Are you sure you want to remove the list '" & dgLists.Rows(dgLists.SelectedCells(0).RowIndex).Cells(1).Value.ToString & "'?", "Remove?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
         If dlg = DialogResult.Yes Then
@@ -94,6 +96,8 @@ Public Class ManageLists
         For i = 0 To dgLists.Rows.Count - 1
             ' Check if it is a new list.
             If dgLists.Rows(i).Cells(0).Value.ToString = "new" Then
+                ' A new list that was removed again before Save is not created.
+                If dgLists.Rows(i).Cells(3).Value = "del" Then Continue For
                 ' Create a new list.
                 Dim lnew As LibraryDataSet.ListsRow = Main.LibraryDataSet.Lists.NewListsRow
                 lnew.Name = dgLists.Rows(i).Cells(1).Value.ToString
@@ -153,8 +157,9 @@ Public Class ManageLists
                 Else
                     ' Add/Change the name.
                     lrow.Name = dgLists.Rows(i).Cells(1).Value.ToString
-                    ' Add/Change the description if it has changed.
-                    If dgLists.Rows(i).Cells(2).Value = Nothing Then
+                    ' Add/Change the description. An emptied cell holds "" (or DBNull), which is
+                    ' stored as an empty description; only a cell without a value is skipped.
+                    If dgLists.Rows(i).Cells(2).Value Is Nothing Then
                     Else
                         lrow.Description = dgLists.Rows(i).Cells(2).Value.ToString
                     End If
