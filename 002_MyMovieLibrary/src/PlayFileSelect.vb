@@ -52,9 +52,11 @@ Public Class PlayFileSelect
         'Set selected cell
         dgFiles.Sort(dgFiles.Columns(3), System.ComponentModel.ListSortDirection.Ascending)
         dgFiles.ClearSelection()
-        ' With no matching files the grid is empty and Rows(0) throws.
-        dgFiles.Rows(0).Cells(2).Selected = True
-        dgFiles.Rows(0).Selected = True
+        ' With no matching files the grid is empty and nothing is selected.
+        If dgFiles.Rows.Count > 0 Then
+            dgFiles.Rows(0).Cells(2).Selected = True
+            dgFiles.Rows(0).Selected = True
+        End If
     End Sub
 
     Private Sub dgFiles_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgFiles.CellClick
@@ -68,15 +70,16 @@ Public Class PlayFileSelect
         Dim direction As String = ""
         If e.KeyCode = Keys.Enter Then
             PlaySelected()
-        Else
+        ElseIf dgFiles.SelectedCells.Count > 0 Then
             If e.KeyCode = Keys.Down Then
                 ' KeyDown fires before the grid moves its own selection, so the target row is
-                ' worked out from the current cell plus or minus one.
-                SelectedRow = dgFiles.SelectedCells(0).RowIndex + 1
+                ' worked out from the current cell plus or minus one, kept on the last or first
+                ' row, where the grid stays.
+                SelectedRow = Math.Min(dgFiles.SelectedCells(0).RowIndex + 1, dgFiles.Rows.Count - 1)
                 direction = "Down"
             End If
             If e.KeyCode = Keys.Up Then
-                SelectedRow = dgFiles.SelectedCells(0).RowIndex - 1
+                SelectedRow = Math.Max(dgFiles.SelectedCells(0).RowIndex - 1, 0)
                 direction = "Up"
             End If
             ' Only an in-range index is applied to the grid.
@@ -87,6 +90,8 @@ Public Class PlayFileSelect
     End Sub
 
     Sub PlaySelected()
+        ' With no files listed there is nothing to play.
+        If dgFiles.Rows.Count = 0 Then Exit Sub
         Dim filepath As String
         filepath = dgFiles.Rows(SelectedRow).Cells(5).Value
         If My.Computer.FileSystem.FileExists(filepath) Then
@@ -98,7 +103,7 @@ Public Class PlayFileSelect
             'Find row for current movie
             Dim currentMovieRow As Integer
             For i = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
-                If ((Main.LibraryDataSet.Movies.Rows(i).Item(19)) = Main.RowID) Then
+                If ((Main.LibraryDataSet.Movies.Rows(i).Item(0)) = Main.RowID) Then
                     currentMovieRow = i
                 End If
             Next
@@ -136,7 +141,7 @@ Public Class PlayFileSelect
         For x = 0 To dgFiles.Rows.Count - 1
             ' Missing files get a message each and are left out of the playlist.
             If (My.Computer.FileSystem.FileExists(dgFiles.Rows(x).Cells(5).Value)) Then
-                My.Computer.FileSystem.WriteAllText(playlistpath, dgFiles.Rows(x).Cells(5).Value & vbNewLine, True, System.Text.Encoding.ASCII)
+                My.Computer.FileSystem.WriteAllText(playlistpath, dgFiles.Rows(x).Cells(5).Value & vbNewLine, True, System.Text.Encoding.UTF8)
             Else
                 MessageBox.Show("The file '" & dgFiles.Rows(x).Cells(5).Value & "' does not exist", "Cannot open file", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
