@@ -182,9 +182,12 @@ Public Class Startup
                 End While
                 con1.Close()
             Catch ex As OleDbException
+                ' The registry keeps its version, so a later start migrates from it, not from 0.
+                VersionInDB = DBversion
             End Try
 
-            ' If reading the Settings table failed, VersionInDB stays 0 and the updater is run.
+            ' If reading the Settings table failed, VersionInDB is the registry's version, older
+            ' than the program here, and the updater is run.
             Dim i As Integer = 0
 
             For Each setting1 In Mylist
