@@ -105,8 +105,9 @@ Public Class BackupRestoreTests
     End Sub
 
     ''' <summary>
-    ''' After a backup, a movie renamed, one deleted and a cover removed, restoring the backup chosen
-    ''' in the dialog's list brings the rows and the cover back, in the database and the main window.
+    ''' After a backup, a movie renamed, one deleted, a file moved and a cover removed, restoring the
+    ''' backup chosen in the dialog's list brings the rows and the cover back, in the database and
+    ''' the main window's tables and list.
     ''' </summary>
     <Fact>
     Public Sub RestoreBringsTheBackupBack()
@@ -114,6 +115,8 @@ Public Class BackupRestoreTests
         Main.LibraryDataSet.Movies.Rows(0)("Name") = "Alpha Renamed"
         Main.LibraryDataSet.Movies.Rows(1).Delete()
         Main.MoviesTableAdapter.Update(Main.LibraryDataSet.Movies)
+        Main.LibraryDataSet.Files.Rows(0)("FilePath") = "/movies/moved.avi"
+        Main.FilesTableAdapter.Update(Main.LibraryDataSet.Files)
         File.Delete(Path.Combine(Library, "Cover", "1.jpg"))
         Assert.Equal(1, Main.dgMovieList.Rows.Count)
 
@@ -135,6 +138,7 @@ Public Class BackupRestoreTests
         Assert.Equal(2, Main.dgMovieList.Rows.Count)
         Assert.Equal("Alpha", Main.dgMovieList.Rows(0).Cells(2).Value)
         Assert.Equal("Beta", Main.dgMovieList.Rows(1).Cells(2).Value)
+        Assert.Equal("", Main.LibraryDataSet.Files.Rows(0)("FilePath"))
         Assert.Equal({1, 2, 3}, File.ReadAllBytes(Path.Combine(Library, "Cover", "1.jpg")))
     End Sub
 

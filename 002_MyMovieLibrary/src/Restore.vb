@@ -231,6 +231,13 @@ Public Class Restore
             ' closes.
             Threading.Thread.Sleep(2000)
             Main.MoviesTableAdapter.Fill(Main.LibraryDataSet.Movies)
+            ' The other tables are read anew too, so no row from before the restore is shown or
+            ' written back over the restored one.
+            Main.FilesTableAdapter.Fill(Main.LibraryDataSet.Files)
+            Main.ListsTableAdapter.Fill(Main.LibraryDataSet.Lists)
+            Main.SettingsTableAdapter.Fill(Main.LibraryDataSet.Settings)
+            Main.FilenameConversionTableAdapter.Fill(Main.LibraryDataSet.FilenameConversion)
+            Main.RentTableAdapter.Fill(Main.LibraryDataSet.Rent)
             Application.DoEvents()
             Me.Close()
         End If
