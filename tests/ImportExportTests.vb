@@ -60,6 +60,40 @@ Public Class ImportExportTests
     End Sub
 
     ''' <summary>
+    ''' Import reads a file split by a separator of two characters, one of which also stands alone in
+    ''' a field, and a file with no line below its top rows.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadsATwoCharacterSeparatorAndAFileOfTopRowsOnly()
+        Dim Main = NewLibraryWindow()
+        Try
+            Dim ImportPath As String = Path.Combine(My_Movie_Library.Database.DataPath, "import.txt")
+            File.WriteAllLines(ImportPath, {"Title||Year", "Alpha|Beta||2001"})
+            Main.Show()
+            Dim Cells As New List(Of String)
+            For Each TopRows In {1, 2}
+                WhileDialogOpen(Sub() ClickButton(Main, Main.btnImport),
+                                Sub(Dialog)
+                                    Dim Import = DirectCast(Dialog, My_Movie_Library.Import)
+                                    Import.tbFilepath.Text = ImportPath
+                                    Import.raOther.Checked = True
+                                    Import.tbOtherSeperator.Text = "||"
+                                    Import.udTopRows.Value = TopRows
+                                    Import.btnAddFolder.PerformClick()
+                                    For Each Row As DataGridViewRow In Import.dgImportFile.Rows
+                                        If Row.Index > 0 Then Cells.AddRange({Row.Cells(0).Value, Row.Cells(1).Value})
+                                    Next
+                                    Import.Close()
+                                End Sub)
+            Next
+            ' The second line in two fields, then the mapping row alone
+            Assert.Equal({"Alpha|Beta", "2001"}, Cells)
+        Finally
+            DropWindow()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Export: the file holds a line per movie with its fields, Plot, Notes and Lists left out, each
     ''' ended by a semicolon, with the semicolons and line breaks in the values removed.
     ''' </summary>

@@ -75,7 +75,7 @@ Public Class Import
             LineText = xLine
             If RowNumber + 1 > Me.udTopRows.Value Or Me.udTopRows.Value = 0 Then
                 ColList.Clear()
-                ColList.AddRange(LineText.Split(SelectedSeperator))  'read cells in the row
+                ColList.AddRange(Split(LineText, SelectedSeperator))  'read cells in the row
 
                 'Go throught the rows, skipping the toprows to ignore
 
@@ -124,7 +124,8 @@ Public Class Import
         Me.dgImportFile.Rows.Add(MyRowLoop)
 
         'Add data rows
-        Me.dgImportFile.Rows.Add(FirstImportRowNumber)
+        ' A file with no lines below the top rows leaves only the mapping row.
+        If FirstImportRowNumber > 0 Then Me.dgImportFile.Rows.Add(FirstImportRowNumber)
         For x = 1 To FirstImportRowNumber
             For y = 0 To (MaxColCounter - 1)
                 ' Array rows keep their file line numbers, so header rows are skipped by offset:
