@@ -94,8 +94,9 @@ Public Class ImportExportTests
     End Sub
 
     ''' <summary>
-    ''' Export: the file holds a line per movie with its fields, Plot, Notes and Lists left out, each
-    ''' ended by a semicolon, with the semicolons and line breaks in the values removed.
+    ''' Export: without a file chosen, the code's message; then the file holds a line per movie, in
+    ''' place of what it held, with its fields, Plot, Notes and Lists left out, each ended by a
+    ''' semicolon, with the semicolons and line breaks in the values removed.
     ''' </summary>
     <Fact>
     Public Sub ExportsALinePerMovie()
@@ -108,10 +109,13 @@ Public Class ImportExportTests
             Main.MoviesTableAdapter.Update(Movies.Rows(1))
             Main.Show()
             Dim ExportPath As String = Path.Combine(My_Movie_Library.Database.DataPath, "export.txt")
+            ' An earlier file of that name, which the export overwrites
+            File.WriteAllText(ExportPath, "Old contents" & vbNewLine)
             Dim Messages As List(Of String) = Nothing
             WhileDialogOpen(Sub() ClickButton(Main, Main.btnExport),
                             Sub(Dialog)
                                 Dim Export = DirectCast(Dialog, My_Movie_Library.Export)
+                                Assert.Equal({"You need to select a file to continue"}, Answering(DialogResult.OK, Sub() Export.btnAddFolder.PerformClick(), True))
                                 Export.tbFilepath.Text = ExportPath
                                 Messages = Answering(DialogResult.OK, Sub() Export.btnAddFolder.PerformClick(), True)
                             End Sub)

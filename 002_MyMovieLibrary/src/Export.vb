@@ -15,7 +15,11 @@ Public Class Export
     End Sub
 
     Private Sub btnAddFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnAddFolder.Click
-
+        ' No path is chosen yet, or the save dialog was cancelled.
+        If tbFilepath.Text = "" Then
+            MessageBox.Show("You need to select a file to continue", "No file selected", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
 
         ' Set up the progress bar
         ProgressBar1.Minimum = 0
@@ -32,6 +36,8 @@ Public Class Export
         Application.DoEvents()
 
         Dim writeText As String = ""
+        ' A file chosen to be overwritten starts empty.
+        My.Computer.FileSystem.WriteAllText(tbFilepath.Text, "", False)
 
         ' Write the movie data
         For r = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
@@ -49,7 +55,7 @@ Public Class Export
                     ' movie on one line.
                     writeText = writeText.Replace(";", "")
                     writeText = writeText.Replace(vbNewLine, "")
-                    ' Appends, so text already in the chosen file is kept.
+                    ' Appends to the file emptied above.
                     My.Computer.FileSystem.WriteAllText(tbFilepath.Text, writeText & ";", True)
 
                 End If
