@@ -38,6 +38,15 @@ Public Class ReportsTests
         Assert.True(File.Exists(Path.Combine(Folder, "Statistics files", "bar.png")))
     End Sub
 
+    ''' <summary>Sorted by a number, Duration (100, 90, 120), both lists go from the shortest movie up.</summary>
+    <Fact>
+    Public Sub ListsSortedByANumber()
+        For Each Report In {0, 1}
+            Dim Html As String = ReportToFile(Report, {"Simple list", "Detailed information"}(Report), 11)
+            Assert.True(Html.IndexOf("Beta") < Html.IndexOf("Alpha") AndAlso Html.IndexOf("Alpha") < Html.IndexOf("Gamma"), "report " & Report)
+        Next
+    End Sub
+
     ''' <summary>Preview, the default printer and the printer dialog go through for each report.</summary>
     <Fact>
     Public Sub PreviewAndPrintersRunThrough()
@@ -68,15 +77,16 @@ Public Class ReportsTests
 
     ''' <summary>
     ''' Sends one report to a file in a new folder, saved under the suggested name through the save
-    ''' dialog, with a name filter that all three movies pass. Returns the saved page.
+    ''' dialog, with a name filter that all three movies pass, sorted by the column SortBy if given.
+    ''' Returns the saved page.
     ''' </summary>
-    Private Function ReportToFile(ByVal Report As Integer, ByVal Name As String) As String
+    Private Function ReportToFile(ByVal Report As Integer, ByVal Name As String, Optional ByVal SortBy As Integer = -1) As String
         Dim Main = LibraryWithMovies()
         Try
             Main.tbSearchName.Text = "a"
             Folder = Path.Combine(Path.GetTempPath(), "ReportsTests_" & Guid.NewGuid().ToString("N"))
             Directory.CreateDirectory(Folder)
-            Assert.True(SendReport(Main, Report, 3, Path.Combine(Folder, Name & ".htm")))
+            Assert.True(SendReport(Main, Report, 3, Path.Combine(Folder, Name & ".htm"), SortBy))
         Finally
             DropWindow()
         End Try
@@ -87,18 +97,19 @@ Public Class ReportsTests
     End Function
 
     ''' <summary>
-    ''' Opens Reports from the main window, picks the report and where it goes, and clicks Print. For
-    ''' a file, the save dialog gets SaveAs typed in and Save clicked. Returns whether the report's
-    ''' output ran to its end with the dialog still open; for a file, whether the file was written (the
-    ''' code then opens it with Process.Start, which Mono here cannot do).
+    ''' Opens Reports from the main window, picks the report, where it goes and any sort column, and
+    ''' clicks Print. For a file, the save dialog gets SaveAs typed in and Save clicked. Returns whether
+    ''' the report's output ran to its end with the dialog still open; for a file, whether the file was
+    ''' written (the code then opens it with Process.Start, which Mono here cannot do).
     ''' </summary>
-    Private Function SendReport(ByVal Main As My_Movie_Library.Main, ByVal Report As Integer, ByVal SendTo As Integer, ByVal SaveAs As String) As Boolean
+    Private Function SendReport(ByVal Main As My_Movie_Library.Main, ByVal Report As Integer, ByVal SendTo As Integer, ByVal SaveAs As String, Optional ByVal SortBy As Integer = -1) As Boolean
         Dim Done As Boolean = False
         WhileDialogOpen(Sub() Main.btnReports.PerformClick(),
                         Sub(Dialog)
                             Dim Reports = DirectCast(Dialog, My_Movie_Library.Reports)
                             Reports.lbReports.SelectedIndex = Report
                             Reports.cbSendTo.SelectedIndex = SendTo
+                            If SortBy >= 0 Then Reports.cbSortBy.SelectedIndex = SortBy
                             ' Runs after the dialog's own handler, so only when that one went through
                             AddHandler Reports.WebBrowser1.DocumentCompleted, Sub() Done = Reports.ReportHTML <> "" AndAlso Reports.Visible
                             Dim Saver As New Timer With {.Interval = 100}

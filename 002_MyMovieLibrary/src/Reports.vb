@@ -208,6 +208,7 @@ Public Class Reports
             Dim Sortedlist(), SortedlistRow As Integer
             Dim SortedListString As String()
             Dim SortedListDate As Date()
+            Dim SortedListNumber As Double()
             Columns = ""
             For i = 0 To clbColumns.Items.Count - 1
                 If clbColumns.GetItemChecked(i) = True Then
@@ -219,6 +220,7 @@ Public Class Reports
             ReDim Sortedlist(ResultsID.Count - 1)
             ReDim SortedListString(ResultsID.Count - 1)
             ReDim SortedListDate(ResultsID.Count - 1)
+            ReDim SortedListNumber(ResultsID.Count - 1)
             Dim Sortedcol As Integer = cbSortBy.SelectedIndex
             SortedlistRow = 0
             For i = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
@@ -226,10 +228,14 @@ Public Class Reports
                     Sortedlist(SortedlistRow) = i
                     If Not Main.LibraryDataSet.Movies.Rows(i).Item(Me.ColNo.Item(Sortedcol)).Equals(DBNull.Value) Then
                         ' Indices 12 and 13 are "Added" and "Last Played" in the order AddCol
-                        ' builds the list, so they are sorted as dates. Adding or moving a column
-                        ' before them shifts these indices.
+                        ' builds the list, so they are sorted as dates. Indices 0, 4, 11 and 14 are
+                        ' "ID", "Rating", "Duration" and "Times Played", sorted as numbers; a rating
+                        ' is stored as "7,5". Adding or moving a column before them shifts these
+                        ' indices.
                         If (cbSortBy.SelectedIndex = 12 Or cbSortBy.SelectedIndex = 13) Then
                             SortedListDate(SortedlistRow) = CDate(Main.LibraryDataSet.Movies.Rows.Item(i).Item(Me.ColNo.Item(Sortedcol)))
+                        ElseIf (cbSortBy.SelectedIndex = 0 Or cbSortBy.SelectedIndex = 4 Or cbSortBy.SelectedIndex = 11 Or cbSortBy.SelectedIndex = 14) Then
+                            SortedListNumber(SortedlistRow) = Val(CStr(Main.LibraryDataSet.Movies.Rows.Item(i).Item(Me.ColNo.Item(Sortedcol))).Replace(",", "."))
                         Else
                             SortedListString(SortedlistRow) = CStr(Main.LibraryDataSet.Movies.Rows.Item(i).Item(Me.ColNo.Item(Sortedcol)))
                         End If
@@ -243,17 +249,19 @@ Public Class Reports
                 If (cbSortBy.SelectedIndex = 12 Or cbSortBy.SelectedIndex = 13) Then
                     'sort the sortedlist according to the sortedlistdate list. This will sort sortedlist by date.
                     System.Array.Sort(SortedListDate, Sortedlist)
+                ElseIf (cbSortBy.SelectedIndex = 0 Or cbSortBy.SelectedIndex = 4 Or cbSortBy.SelectedIndex = 11 Or cbSortBy.SelectedIndex = 14) Then
+                    System.Array.Sort(SortedListNumber, Sortedlist)
                 Else
                     'sort the sortedlist according to the sortedlist list. This will sort sortedlist by the values of sortedlist.
                     System.Array.Sort(SortedListString, Sortedlist)
                 End If
+            End If
 
-                If cbSortOrder.SelectedIndex = 1 Then
-                    'Reverse sort
-                    System.Array.Reverse(Sortedlist)
-                    System.Array.Reverse(SortedListString)
-                    System.Array.Reverse(SortedListDate)
-                End If
+            If cbSortOrder.SelectedIndex = 1 Then
+                'Reverse sort
+                System.Array.Reverse(Sortedlist)
+                System.Array.Reverse(SortedListString)
+                System.Array.Reverse(SortedListDate)
             End If
 
             RowItems = New List(Of String)
@@ -317,9 +325,11 @@ Public Class Reports
             Dim Sortedlist(), SortedlistRow As Integer
             Dim SortedListString As String()
             Dim SortedListDate As Date()
+            Dim SortedListNumber As Double()
             ReDim Sortedlist(ResultsID.Count - 1)
             ReDim SortedListString(ResultsID.Count - 1)
             ReDim SortedListDate(ResultsID.Count - 1)
+            ReDim SortedListNumber(ResultsID.Count - 1)
             Dim Sortedcol As Integer = cbSortBy.SelectedIndex
             SortedlistRow = 0
             For i = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
@@ -328,6 +338,8 @@ Public Class Reports
                     If Not Main.LibraryDataSet.Movies.Rows(i).Item(Me.ColNo.Item(Sortedcol)).Equals(DBNull.Value) Then
                         If (cbSortBy.SelectedIndex = 12 Or cbSortBy.SelectedIndex = 13) Then
                             SortedListDate(SortedlistRow) = CDate(Main.LibraryDataSet.Movies.Rows.Item(i).Item(Me.ColNo.Item(Sortedcol)))
+                        ElseIf (cbSortBy.SelectedIndex = 0 Or cbSortBy.SelectedIndex = 4 Or cbSortBy.SelectedIndex = 11 Or cbSortBy.SelectedIndex = 14) Then
+                            SortedListNumber(SortedlistRow) = Val(CStr(Main.LibraryDataSet.Movies.Rows.Item(i).Item(Me.ColNo.Item(Sortedcol))).Replace(",", "."))
                         Else
                             SortedListString(SortedlistRow) = CStr(Main.LibraryDataSet.Movies.Rows.Item(i).Item(Me.ColNo.Item(Sortedcol)))
                         End If
@@ -340,6 +352,8 @@ Public Class Reports
             If (cbSortBy.SelectedIndex = 12 Or cbSortBy.SelectedIndex = 13) Then
                 'sort the sortedlist according to the sortedlistdate list. This will sort sortedlist by date.
                 System.Array.Sort(SortedListDate, Sortedlist)
+            ElseIf (cbSortBy.SelectedIndex = 0 Or cbSortBy.SelectedIndex = 4 Or cbSortBy.SelectedIndex = 11 Or cbSortBy.SelectedIndex = 14) Then
+                System.Array.Sort(SortedListNumber, Sortedlist)
             Else
                 'sort the sortedlist according to the sortedlist list. This will sort sortedlist by the values of sortedlist.
                 System.Array.Sort(SortedListString, Sortedlist)
