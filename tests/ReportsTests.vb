@@ -31,6 +31,7 @@ Public Class ReportsTests
         NoPlaceholdersLeft(Html, "[movies]", "[Filter]", "[Results]", "[genres]", "[hours]", "[minutes]", "[HighestRankedMovie]", "[HighestRank]", "[LowestRankedMovie]", "[LowestRank]", "[graphs]")
         Assert.Contains("Beta (2005)", Html)
         Assert.Contains("Gamma (2010)", Html)
+        Assert.Contains("Highest rated movie: Beta (2005), rating " & 8.5D & "<br>", Html)
         Assert.Contains("<h3>Number of movies pr Genre</h3>", Html)
         Assert.Contains("<h3>Number of movies pr Director</h3>", Html)
         Assert.Contains("<td width=""220px"" class=""first"">Carl Director</td>", Html)

@@ -490,16 +490,17 @@ Public Class Reports
                     If Not Main.LibraryDataSet.Movies.Rows(i).Item(5).Equals(DBNull.Value) Then
                         If IsNumeric(Main.LibraryDataSet.Movies.Rows(i).Item(5).ToString) Then
                             ' The strict comparison keeps the first film in table order when
-                            ' ratings tie.
-                            If CDbl(Main.LibraryDataSet.Movies.Rows(i).Item(5).ToString) > HighestRank Then
-                                HighestRank = CDec(Main.LibraryDataSet.Movies.Rows(i).Item(5).ToString)
+                            ' ratings tie. A rating is stored as "7,5", read as 7.5 whatever the
+                            ' decimal separator.
+                            If Val(Main.LibraryDataSet.Movies.Rows(i).Item(5).ToString.Replace(",", ".")) > HighestRank Then
+                                HighestRank = CDec(Val(Main.LibraryDataSet.Movies.Rows(i).Item(5).ToString.Replace(",", ".")))
                                 HighestRankedMovie = Main.LibraryDataSet.Movies.Rows(i).Item(1).ToString
                                 If Not Main.LibraryDataSet.Movies.Rows(i).Item(2).Equals(DBNull.Value) Then
                                     HighestRankedMovie += " (" & Main.LibraryDataSet.Movies.Rows(i).Item(2).ToString & ")"
                                 End If
                             End If
-                            If CDbl(Main.LibraryDataSet.Movies.Rows(i).Item(5).ToString) < LowestRank Then
-                                LowestRank = CDec(Main.LibraryDataSet.Movies.Rows(i).Item(5).ToString)
+                            If Val(Main.LibraryDataSet.Movies.Rows(i).Item(5).ToString.Replace(",", ".")) < LowestRank Then
+                                LowestRank = CDec(Val(Main.LibraryDataSet.Movies.Rows(i).Item(5).ToString.Replace(",", ".")))
                                 LowestRankedMovie = Main.LibraryDataSet.Movies.Rows(i).Item(1).ToString
                                 If Not Main.LibraryDataSet.Movies.Rows(i).Item(2).Equals(DBNull.Value) Then
                                     LowestRankedMovie += " (" & Main.LibraryDataSet.Movies.Rows(i).Item(2).ToString & ")"
@@ -673,7 +674,8 @@ Public Class Reports
                 Graph = Graph.Replace("[width]", CStr(Math.Round(GenreSortedCount(0) / MaxCount, 0, MidpointRounding.AwayFromZero)))
                 Graphs += Graph
                 ' The first and last rows use their own templates so they get the "first" and
-                ' "last" classes. This loop covers the rows in between.
+                ' "last" classes. This loop covers the rows in between; a single label is only
+                ' the first row.
                 For i As Integer = 1 To GenreSortedList.Count - 2
                     Graph = GraphRowTemplate
                     Graph = Graph.Replace("[name]", GenreSortedList(i))
@@ -681,11 +683,13 @@ Public Class Reports
                     Graph = Graph.Replace("[width]", CStr(Math.Round(GenreSortedCount(i) / MaxCount, 0, MidpointRounding.AwayFromZero)))
                     Graphs += Graph
                 Next
-                Graph = GraphRowLastTemplate
-                Graph = Graph.Replace("[name]", GenreSortedList(GenreSortedList.Count - 1))
-                Graph = Graph.Replace("[value]", CStr(GenreSortedCount(GenreSortedList.Count - 1)))
-                Graph = Graph.Replace("[width]", CStr(Math.Round(GenreSortedCount(GenreSortedList.Count - 1) / MaxCount, 0, MidpointRounding.AwayFromZero)))
-                Graphs += Graph
+                If GenreSortedList.Count > 1 Then
+                    Graph = GraphRowLastTemplate
+                    Graph = Graph.Replace("[name]", GenreSortedList(GenreSortedList.Count - 1))
+                    Graph = Graph.Replace("[value]", CStr(GenreSortedCount(GenreSortedList.Count - 1)))
+                    Graph = Graph.Replace("[width]", CStr(Math.Round(GenreSortedCount(GenreSortedList.Count - 1) / MaxCount, 0, MidpointRounding.AwayFromZero)))
+                    Graphs += Graph
+                End If
                 Graphs += GraphEndTemplate
             End If
             If clbColumns.GetItemChecked(1) AndAlso ActorSortedList.Count > 0 Then
@@ -707,11 +711,13 @@ Public Class Reports
                     Graph = Graph.Replace("[width]", CStr(Math.Round(ActorSortedCount(i) / MaxCount, 0, MidpointRounding.AwayFromZero)))
                     Graphs += Graph
                 Next
-                Graph = GraphRowLastTemplate
-                Graph = Graph.Replace("[name]", ActorSortedList(ActorSortedList.Count - 1))
-                Graph = Graph.Replace("[value]", CStr(ActorSortedCount(ActorSortedList.Count - 1)))
-                Graph = Graph.Replace("[width]", CStr(Math.Round(ActorSortedCount(ActorSortedList.Count - 1) / MaxCount, 0, MidpointRounding.AwayFromZero)))
-                Graphs += Graph
+                If ActorSortedList.Count > 1 Then
+                    Graph = GraphRowLastTemplate
+                    Graph = Graph.Replace("[name]", ActorSortedList(ActorSortedList.Count - 1))
+                    Graph = Graph.Replace("[value]", CStr(ActorSortedCount(ActorSortedList.Count - 1)))
+                    Graph = Graph.Replace("[width]", CStr(Math.Round(ActorSortedCount(ActorSortedList.Count - 1) / MaxCount, 0, MidpointRounding.AwayFromZero)))
+                    Graphs += Graph
+                End If
                 Graphs += GraphEndTemplate
             End If
             If clbColumns.GetItemChecked(2) AndAlso DirectorSortedList.Count > 0 Then
@@ -733,11 +739,13 @@ Public Class Reports
                     Graph = Graph.Replace("[width]", CStr(Math.Round(DirectorSortedCount(i) / MaxCount, 0, MidpointRounding.AwayFromZero)))
                     Graphs += Graph
                 Next
-                Graph = GraphRowLastTemplate
-                Graph = Graph.Replace("[name]", DirectorSortedList(DirectorSortedList.Count - 1))
-                Graph = Graph.Replace("[value]", CStr(DirectorSortedCount(DirectorSortedList.Count - 1)))
-                Graph = Graph.Replace("[width]", CStr(Math.Round(DirectorSortedCount(DirectorSortedList.Count - 1) / MaxCount, 0, MidpointRounding.AwayFromZero)))
-                Graphs += Graph
+                If DirectorSortedList.Count > 1 Then
+                    Graph = GraphRowLastTemplate
+                    Graph = Graph.Replace("[name]", DirectorSortedList(DirectorSortedList.Count - 1))
+                    Graph = Graph.Replace("[value]", CStr(DirectorSortedCount(DirectorSortedList.Count - 1)))
+                    Graph = Graph.Replace("[width]", CStr(Math.Round(DirectorSortedCount(DirectorSortedList.Count - 1) / MaxCount, 0, MidpointRounding.AwayFromZero)))
+                    Graphs += Graph
+                End If
                 Graphs += GraphEndTemplate
             End If
             If clbColumns.GetItemChecked(3) AndAlso YearSortedList.Count > 0 Then
@@ -759,11 +767,13 @@ Public Class Reports
                     Graph = Graph.Replace("[width]", CStr(Math.Round(YearSortedCount(i) / MaxCount, 0, MidpointRounding.AwayFromZero)))
                     Graphs += Graph
                 Next
-                Graph = GraphRowLastTemplate
-                Graph = Graph.Replace("[name]", YearSortedList(YearSortedList.Count - 1))
-                Graph = Graph.Replace("[value]", CStr(YearSortedCount(YearSortedList.Count - 1)))
-                Graph = Graph.Replace("[width]", CStr(Math.Round(YearSortedCount(YearSortedList.Count - 1) / MaxCount, 0, MidpointRounding.AwayFromZero)))
-                Graphs += Graph
+                If YearSortedList.Count > 1 Then
+                    Graph = GraphRowLastTemplate
+                    Graph = Graph.Replace("[name]", YearSortedList(YearSortedList.Count - 1))
+                    Graph = Graph.Replace("[value]", CStr(YearSortedCount(YearSortedList.Count - 1)))
+                    Graph = Graph.Replace("[width]", CStr(Math.Round(YearSortedCount(YearSortedList.Count - 1) / MaxCount, 0, MidpointRounding.AwayFromZero)))
+                    Graphs += Graph
+                End If
                 Graphs += GraphEndTemplate
             End If
 
