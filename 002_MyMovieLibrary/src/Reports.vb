@@ -410,8 +410,8 @@ Public Class Reports
                     ' index j names the field at index j.
                     TableCell += "<b>" & ColumnNames.Item(j) & ": </b>" & RowItems.Item(j) & "<br>"
                 Next
-                ' Strips the trailing "<br>" added after the last field.
-                TableCell = TableCell.Remove(TableCell.Length - 4)
+                ' Strips the trailing "<br>" added after the last field, if any.
+                If RowItems.Count > 0 Then TableCell = TableCell.Remove(TableCell.Length - 4)
                 TableCell += Cellend
                 If Cellcount = 2 Then
                     TableCell += vbNewLine & "</tr>"
