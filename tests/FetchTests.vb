@@ -251,7 +251,8 @@ Public Class FetchTests
 
     ''' <summary>
     ''' FindIMDBid finds the id of a movie that has none and saves it; asked whether to update the
-    ''' movie's information, Yes opens UpdateMovies on it, which fetches the fields and the poster.
+    ''' movie's information, Yes opens UpdateMovies on it, which fetches the fields and the poster, and
+    ''' then saves a value typed in for a field.
     ''' </summary>
     <Fact>
     Public Sub FindIMDBidThenUpdateMoviesFromTheWeb()
@@ -293,6 +294,19 @@ Public Class FetchTests
         Assert.Equal(99, Movie.Duration)
         Assert.Equal("\Cover\" & Movie.Movie_ID & ".jpg", Movie.Cover)
         Assert.True(File.Exists(Path.Combine(My_Movie_Library.Database.DataPath, "Cover", Movie.Movie_ID & ".jpg")))
+
+        ' Each field shows ticked. Save writes the New Value of the one left ticked, Media, beyond the
+        ' first seven, to the movie ticked again in the list that the update filled anew
+        Assert.Equal(CObj(True), Updater.dgFieldsToUpdate.Rows(0).Cells(0).FormattedValue)
+        Main.dgMovieList.Rows(0).Cells(0).Value = True
+        For Each Row As DataGridViewRow In Updater.dgFieldsToUpdate.Rows
+            Row.Cells(0).Value = False
+        Next
+        Updater.dgFieldsToUpdate.Rows(10).Cells(0).Value = True
+        Updater.dgFieldsToUpdate.Rows(10).Cells(2).Value = "BlueRay"
+        Assert.Equal({"Update from IMDB?"}, Answering(DialogResult.Yes, Sub() Updater.btnSave.PerformClick()))
+        Movie = Main.LibraryDataSet.Movies.Rows(0)
+        Assert.Equal({"BlueRay", "The Quiet Lantern"}, {Movie.Media, Movie.Name})
         Updater.Close()
     End Sub
 End Class

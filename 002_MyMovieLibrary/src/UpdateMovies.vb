@@ -16,7 +16,7 @@ Public Class UpdateMovies
         For I As Integer = 1 To Main.LibraryDataSet.Movies.Columns.Count - 3
             ' Every field starts checked, with an empty New Value and "1" in the hidden IMDBtrue
             ' column.
-            Me.dgFieldsToUpdate.Rows.Add({CStr(True), Main.LibraryDataSet.Movies.Columns(I).ColumnName, "", "1"})
+            Me.dgFieldsToUpdate.Rows.Add({True, Main.LibraryDataSet.Movies.Columns(I).ColumnName, "", "1"})
         Next
 
     End Sub
@@ -219,11 +219,15 @@ Public Class UpdateMovies
                 Next
                 Dim Movierow As LibraryDataSet.MoviesRow = Main.LibraryDataSet.Movies.Rows(CInt(MovieID))
 
-                For io As Integer = 0 To 6
+                For io As Integer = 0 To Me.dgFieldsToUpdate.Rows.Count - 1
                     If Me.dgFieldsToUpdate.Rows(io).Cells(0).Value = True Then
-                        ' Only columns 1 to 7 are written here. A checked field with an untouched
-                        ' New Value overwrites the stored value with an empty string.
-                        Movierow.Item(io + 1) = Me.dgFieldsToUpdate.Rows(io).Cells(2).Value
+                        ' Grid row io is column io + 1. A checked field with an untouched New Value
+                        ' is emptied: a text field gets an empty string, a number or date no value.
+                        If Convert.ToString(Me.dgFieldsToUpdate.Rows(io).Cells(2).Value) = "" And Movierow.Table.Columns(io + 1).DataType IsNot GetType(String) Then
+                            Movierow.Item(io + 1) = DBNull.Value
+                        Else
+                            Movierow.Item(io + 1) = Me.dgFieldsToUpdate.Rows(io).Cells(2).Value
+                        End If
                     End If
                 Next
 
