@@ -546,6 +546,8 @@ Partial Public Class Main
             SelectedRow = dgMovieList.SelectedCells.Item(0).RowIndex - 1 ' Selected Row
             direction = "Up"
         End If
+        ' Other keys have no direction to step past hidden rows in, so they leave the selection alone.
+        If direction = "" Then Exit Sub
 
         Dim vissibleFound As Boolean = False
         ' Steps past hidden rows until a visible row is found or the index leaves the grid.
