@@ -65,11 +65,16 @@ Public Class MainSearchListTests
             Assert.Equal("Alpha,Gamma", Shown(Main))
             Main.tbSearchDirector.Text = "Eve"
             Assert.Equal("", Shown(Main))
+            ' An arrow key in the list that shows no movie does nothing
+            Raise(Main.dgMovieList, GetType(Control), "OnKeyDown", New KeyEventArgs(Keys.Down))
             Main.tbSearchActor.Text = ""
             Main.tbSearchDirector.Text = ""
             Main.cbSearchMedia.Text = "Harddisk"
             Assert.Equal("Gamma", Shown(Main))
             Assert.Equal("Gamma (2010)", Main.lbName.Text)
+            ' Up finds no movie shown above, so Gamma stays the chosen row
+            Raise(Main.dgMovieList, GetType(Control), "OnKeyDown", New KeyEventArgs(Keys.Up))
+            Assert.Equal(2, Main.SelectedRow)
 
             ' Hiding the panel ends the search
             Main.btnSearch.PerformClick()

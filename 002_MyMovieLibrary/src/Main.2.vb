@@ -538,6 +538,8 @@ Partial Public Class Main
     ''' </summary>
     Private Sub dgMovieList_KyePressDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgMovieList.KeyDown
         Dim direction As String = ""
+        ' A list that shows no movie has no selected row to move from.
+        If dgMovieList.SelectedCells.Count = 0 Then Exit Sub
         If e.KeyCode = Keys.Down Then
             SelectedRow = dgMovieList.SelectedCells.Item(0).RowIndex + 1 ' Selected Row
             direction = "Down"
@@ -567,7 +569,7 @@ Partial Public Class Main
 
         Loop
 
-        ' If no visible row is left in that direction, SelectedRow stays at -1 or Rows.Count, and
+        ' If no visible row is left in that direction, SelectedRow goes back to the selected row, and
         ' the selection and details are unchanged.
         If (SelectedRow >= 0 And SelectedRow < dgMovieList.Rows.Count) Then
             dgMovieList.Rows(SelectedRow).Selected = True
@@ -576,6 +578,8 @@ Partial Public Class Main
             RowID = dgMovieList.Rows(SelectedRow).Cells(1).Value
 
             ShowDetailedValues(RowID)
+        Else
+            SelectedRow = dgMovieList.SelectedCells.Item(0).RowIndex
         End If
 
     End Sub
