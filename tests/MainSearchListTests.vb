@@ -65,8 +65,9 @@ Public Class MainSearchListTests
             Assert.Equal("Alpha,Gamma", Shown(Main))
             Main.tbSearchDirector.Text = "Eve"
             Assert.Equal("", Shown(Main))
-            ' An arrow key in the list that shows no movie does nothing
+            ' An arrow key or Enter in the list that shows no movie does nothing
             Raise(Main.dgMovieList, GetType(Control), "OnKeyDown", New KeyEventArgs(Keys.Down))
+            Raise(Main, GetType(Control), "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Main.tbSearchActor.Text = ""
             Main.tbSearchDirector.Text = ""
             Main.cbSearchMedia.Text = "Harddisk"

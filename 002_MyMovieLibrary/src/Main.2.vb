@@ -455,8 +455,8 @@ Partial Public Class Main
     ''' </summary>
     Private Sub dgMovieList_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgMovieList.CellClick
 
-        ' Nothing happens while the Movies table is empty.
-        If LibraryDataSet.Movies.Rows.Count > 0 Then
+        ' Nothing happens while the Movies table is empty or the list shows no movie.
+        If LibraryDataSet.Movies.Rows.Count > 0 And dgMovieList.SelectedCells.Count > 0 Then
             SelectedRow = dgMovieList.SelectedCells.Item(0).RowIndex ' Selected Row
             If e.ColumnIndex > 0 Then dgMovieList.Rows(SelectedRow).Selected = True
 
@@ -495,6 +495,8 @@ Partial Public Class Main
     End Sub
 
     Private Sub dgMovieList_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgMovieList.CellDoubleClick
+        ' A list that shows no movie has none to act on.
+        If dgMovieList.SelectedCells.Count = 0 Then Exit Sub
         dgMovieList.Rows(SelectedRow).Selected = True
 
         Application.DoEvents()
