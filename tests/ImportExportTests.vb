@@ -61,7 +61,7 @@ Public Class ImportExportTests
 
     ''' <summary>
     ''' Import reads a file split by a separator of two characters, one of which also stands alone in
-    ''' a field, and a file with no line below its top rows.
+    ''' a field, a file with no line below its top rows, and an empty file.
     ''' </summary>
     <Fact>
     Public Sub ReadsATwoCharacterSeparatorAndAFileOfTopRowsOnly()
@@ -71,7 +71,9 @@ Public Class ImportExportTests
             File.WriteAllLines(ImportPath, {"Title||Year", "Alpha|Beta||2001"})
             Main.Show()
             Dim Cells As New List(Of String)
-            For Each TopRows In {1, 2}
+            ' One top row ignored, two, then an empty file
+            For Each TopRows In {1, 2, 0}
+                If TopRows = 0 Then File.WriteAllText(ImportPath, "")
                 WhileDialogOpen(Sub() ClickButton(Main, Main.btnImport),
                                 Sub(Dialog)
                                     Dim Import = DirectCast(Dialog, My_Movie_Library.Import)
@@ -86,7 +88,7 @@ Public Class ImportExportTests
                                     Import.Close()
                                 End Sub)
             Next
-            ' The second line in two fields, then the mapping row alone
+            ' The second line in two fields, then the mapping row alone, then no row
             Assert.Equal({"Alpha|Beta", "2001"}, Cells)
         Finally
             DropWindow()

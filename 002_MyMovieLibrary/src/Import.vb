@@ -121,7 +121,8 @@ Public Class Import
         Next
 
         'add row
-        Me.dgImportFile.Rows.Add(MyRowLoop)
+        ' An empty file gives no columns, and the grid takes no row without them.
+        If MaxColCounter > 0 Then Me.dgImportFile.Rows.Add(MyRowLoop)
 
         'Add data rows
         ' A file with no lines below the top rows leaves only the mapping row.
