@@ -295,18 +295,22 @@ Public Class FetchTests
         Assert.Equal("\Cover\" & Movie.Movie_ID & ".jpg", Movie.Cover)
         Assert.True(File.Exists(Path.Combine(My_Movie_Library.Database.DataPath, "Cover", Movie.Movie_ID & ".jpg")))
 
-        ' Each field shows ticked. Save writes the New Value of the one left ticked, Media, beyond the
-        ' first seven, to the movie ticked again in the list that the update filled anew
+        ' Each field shows ticked, and a click on the Field Name header leaves them in their order.
+        ' Save writes the New Value of the one left ticked, Notes, beyond the first seven, to the
+        ' movie ticked again in the list that the update filled anew
         Assert.Equal(CObj(True), Updater.dgFieldsToUpdate.Rows(0).Cells(0).FormattedValue)
+        Raise(Updater.dgFieldsToUpdate, GetType(DataGridView), "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(1, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
         Main.dgMovieList.Rows(0).Cells(0).Value = True
         For Each Row As DataGridViewRow In Updater.dgFieldsToUpdate.Rows
             Row.Cells(0).Value = False
+            If Row.Cells(1).Value = "Notes" Then
+                Row.Cells(0).Value = True
+                Row.Cells(2).Value = "A note"
+            End If
         Next
-        Updater.dgFieldsToUpdate.Rows(10).Cells(0).Value = True
-        Updater.dgFieldsToUpdate.Rows(10).Cells(2).Value = "BlueRay"
         Assert.Equal({"Update from IMDB?"}, Answering(DialogResult.Yes, Sub() Updater.btnSave.PerformClick()))
         Movie = Main.LibraryDataSet.Movies.Rows(0)
-        Assert.Equal({"BlueRay", "The Quiet Lantern"}, {Movie.Media, Movie.Name})
+        Assert.Equal({"A note", "", "The Quiet Lantern"}, {Movie.Notes, Movie.Location, Movie.Name})
         Updater.Close()
     End Sub
 End Class

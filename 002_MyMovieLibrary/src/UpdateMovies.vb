@@ -12,7 +12,11 @@ Public Class UpdateMovies
         Me.GroupWhatToChange.StateCommon.Back.Color1 = Main.SkinInactive1Color
 
         ' Grid row r stands for Movies column r + 1, leaving out column 0 and the last two
-        ' columns. With 20 columns, grid rows 0 to 16 hold columns 1 to 17.
+        ' columns. With 20 columns, grid rows 0 to 16 hold columns 1 to 17, so a click on a
+        ' column header must not sort the rows.
+        For Each Column As DataGridViewColumn In Me.dgFieldsToUpdate.Columns
+            Column.SortMode = DataGridViewColumnSortMode.NotSortable
+        Next
         For I As Integer = 1 To Main.LibraryDataSet.Movies.Columns.Count - 3
             ' Every field starts checked, with an empty New Value and "1" in the hidden IMDBtrue
             ' column.
