@@ -5,9 +5,10 @@
 <Collection("Main window")>
 Public Class ImportExportTests
     ''' <summary>
-    ''' Import: a missing file gives the code's message; a semicolon file of three movies with a
-    ''' header row and quoted fields, its columns mapped to fields on the grid's first row, gives three
-    ''' new movies with those values in the database and the main window's list.
+    ''' Import: a missing file gives the code's message; a semicolon file of four movies with a
+    ''' header row and quoted fields, its columns mapped to fields on the grid's first row, gives four
+    ''' new movies with those values in the database and the main window's list; an empty field leaves
+    ''' a number without a value.
     ''' </summary>
     <Fact>
     Public Sub ImportsMappedColumnsOfADelimitedFile()
@@ -17,7 +18,8 @@ Public Class ImportExportTests
             File.WriteAllLines(ImportPath, {"""IMDB"";""Title"";""Year"";""Genre"";""Rating"";""Minutes""",
                                             """tt0000011"";""Alpha"";""2001"";""Drama"";""7.5"";""101""",
                                             """tt0000012"";""Beta"";""2002"";""Comedy"";""6.1"";""102""",
-                                            """tt0000013"";""Gamma"";""2003"";""Horror"";""8.0"";""103"""})
+                                            """tt0000013"";""Gamma"";""2003"";""Horror"";""8.0"";""103""",
+                                            """tt0000014"";""Delta"";""2004"";""Drama"";""5.0"";"""""})
             Main.Show()
             Dim Messages As List(Of String) = Nothing
             WhileDialogOpen(Sub() ClickButton(Main, Main.btnImport),
@@ -31,7 +33,7 @@ Public Class ImportExportTests
                                 Import.udTopRows.Value = 1
                                 Import.cbQuotationMarks.Checked = True
                                 Import.btnAddFolder.PerformClick()
-                                Assert.Equal(4, Import.dgImportFile.RowCount)
+                                Assert.Equal(5, Import.dgImportFile.RowCount)
                                 Assert.Equal("Alpha", Import.dgImportFile.Rows(1).Cells(1).Value)
                                 Dim Fields = {"IMDB_ID", "Name", "Release_Year", "Genre", "Rating", "Duration"}
                                 For Column = 0 To 5
@@ -39,12 +41,12 @@ Public Class ImportExportTests
                                 Next
                                 Messages = Answering(DialogResult.OK, Sub() Import.btnAddFolder.PerformClick(), True)
                             End Sub)
-            Assert.Equal({"All 3 movies was imported."}, Messages)
+            Assert.Equal({"All 4 movies was imported."}, Messages)
 
             ' The table as the database now holds it
             Main.MoviesTableAdapter.Fill(Main.LibraryDataSet.Movies)
             Dim Movies = Main.LibraryDataSet.Movies
-            Assert.Equal(3, Movies.Rows.Count)
+            Assert.Equal(4, Movies.Rows.Count)
             For Each Index In {0, 1, 2}
                 Dim Movie As My_Movie_Library.LibraryDataSet.MoviesRow = Movies.Rows(Index)
                 Assert.Equal({"tt000001" & (Index + 1), {"Alpha", "Beta", "Gamma"}(Index), "200" & (Index + 1), {"Drama", "Comedy", "Horror"}(Index), {"7.5", "6.1", "8.0"}(Index)},
@@ -53,7 +55,8 @@ Public Class ImportExportTests
                 Assert.Equal(Movie("ID"), Movie.Movie_ID)
                 Assert.Equal(Movie.Name, Main.dgMovieList.Rows(Index).Cells(2).Value)
             Next
-            Assert.Equal(3, Main.dgMovieList.Rows.Count)
+            Assert.Equal({"Delta", DBNull.Value}, {Movies.Rows(3)("Name"), Movies.Rows(3)("Duration")})
+            Assert.Equal(4, Main.dgMovieList.Rows.Count)
         Finally
             DropWindow()
         End Try

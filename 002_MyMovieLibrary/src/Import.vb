@@ -188,7 +188,12 @@ Public Class Import
 
                 'update
                 If ColumnToUpdate < 999 Then
-                    Mymovie_row(ColumnToUpdate) = Me.dgImportFile.Rows(RowCounter).Cells(ColCounter).Value
+                    ' An empty field leaves a number or date column without a value.
+                    If Convert.ToString(Me.dgImportFile.Rows(RowCounter).Cells(ColCounter).Value) = "" And Main.LibraryDataSet.Movies.Columns(ColumnToUpdate).DataType IsNot GetType(String) Then
+                        Mymovie_row(ColumnToUpdate) = DBNull.Value
+                    Else
+                        Mymovie_row(ColumnToUpdate) = Me.dgImportFile.Rows(RowCounter).Cells(ColCounter).Value
+                    End If
                 End If
             Next
             ' Set after mapping, so a Movie_ID mapped from the file is always replaced.
