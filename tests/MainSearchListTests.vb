@@ -387,11 +387,11 @@ Public Class MainSearchListTests
             For Each Backup As String In Directory.GetFiles(BackupFolder)
                 File.Delete(Backup)
             Next
-            My_Movie_Library.ExitFast.db = True
+            My_Movie_Library.ExitFast.Requested = True
             Main.Close()
             Assert.Empty(Directory.GetFiles(BackupFolder))
         Finally
-            My_Movie_Library.ExitFast.db = False
+            My_Movie_Library.ExitFast.Requested = False
             DropWindow()
         End Try
     End Sub

@@ -5,5 +5,5 @@ Imports Microsoft.VisualBasic.FileIO.FileSystem
 ''' Module members are shared, so every caller sees one value, initially False.
 ''' </summary>
 Friend Module ExitFast
-    Public db As Boolean
+    Public Requested As Boolean
 End Module

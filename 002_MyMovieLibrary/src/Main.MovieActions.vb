@@ -1029,7 +1029,7 @@ Partial Public Class Main
         ReadFromSettingsDatabase("Layout", String.Join(";", Layout))
         WriteToSettingsDatabase("Layout", String.Join(";", Layout))
 
-        If ExitFast.db = False Then
+        If ExitFast.Requested = False Then
             If CheckMessageBox.ShowMessageBox("Backup", "Do you want to back up your movie library now?", "Remember my answer", My.Resources.backup2, "BackupOnExit") = Windows.Forms.DialogResult.Yes Then
                 AutoBackupNow = True
                 Backup.ShowDialog()

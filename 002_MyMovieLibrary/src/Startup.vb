@@ -249,7 +249,7 @@ Public Class Startup
     End Sub
 
     Public Sub RunUpdate()
-        ExitFast.db = True
+        ExitFast.Requested = True
         Dim myFileVersionInfo As FileVersionInfo
         Dim fileversion As String
         Dim updateversion As Integer
