@@ -362,10 +362,10 @@ Partial Public Class Main
         Call ConnectToDB()
 
 
-        For lol = 0 To LibraryDataSet.Settings.Rows.Count - 1
+        For i = 0 To LibraryDataSet.Settings.Rows.Count - 1
 
-            If LibraryDataSet.Settings.Rows(lol).Item(1) = SettingsVariable Then
-                Dim editRow As LibraryDataSet.SettingsRow = LibraryDataSet.Settings.Rows(lol)
+            If LibraryDataSet.Settings.Rows(i).Item(1) = SettingsVariable Then
+                Dim editRow As LibraryDataSet.SettingsRow = LibraryDataSet.Settings.Rows(i)
 
                 editRow.SettingsValue = SettingsValue
 
@@ -389,11 +389,11 @@ Partial Public Class Main
         Dim Exists As Boolean = False
         ' Column 1 holds the setting name and column 2 its value. With duplicate names the last
         ' matching row wins.
-        For lol = 0 To LibraryDataSet.Settings.Rows.Count - 1
+        For i = 0 To LibraryDataSet.Settings.Rows.Count - 1
 
-            If LibraryDataSet.Settings.Rows(lol).Item(1) = SettingsVariable Then
+            If LibraryDataSet.Settings.Rows(i).Item(1) = SettingsVariable Then
                 Exists = True
-                SettingsValue = LibraryDataSet.Settings.Rows(lol).Item(2)
+                SettingsValue = LibraryDataSet.Settings.Rows(i).Item(2)
 
             End If
 
