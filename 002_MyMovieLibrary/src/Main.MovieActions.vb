@@ -46,27 +46,27 @@ Partial Public Class Main
             If IsNumeric((Me.LibraryDataSet.Movies.Rows.Item(DatasetRowID).Item(5))) Then
 
                 Dim DecSep As Char = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator 'Get the system's decimal separator
-                Dim dblS As String
+                Dim RatingText As String
 
                 ' Convert.ToDecimal parses with the current culture. Where the decimal separator
                 ' is a dot, a comma counts as a group separator, so a stored "7,5" would become
                 ' 75. Swapping the comma for a dot makes it 7.5. With any other separator a dot,
                 ' as in a stored "7.5", is swapped for that separator the same way.
                 If DecSep = "." Then
-                    dblS = Me.LibraryDataSet.Movies.Rows.Item(DatasetRowID).Item(5).ToString.Replace(",", ".")
+                    RatingText = Me.LibraryDataSet.Movies.Rows.Item(DatasetRowID).Item(5).ToString.Replace(",", ".")
                 Else
-                    dblS = Me.LibraryDataSet.Movies.Rows.Item(DatasetRowID).Item(5).ToString.Replace(".", DecSep)
+                    RatingText = Me.LibraryDataSet.Movies.Rows.Item(DatasetRowID).Item(5).ToString.Replace(".", DecSep)
                 End If
 
-                Dim dblS2 As Decimal = Convert.ToDecimal(dblS) 'Convert the value of column rating to Decimal
+                Dim Rating As Decimal = Convert.ToDecimal(RatingText) 'Convert the value of column rating to Decimal
 
-                ' The label shows the stored text, not the normalised dblS, so a rating stored as
+                ' The label shows the stored text, not the normalised RatingText, so a rating stored as
                 ' "7,5" still reads "7,5/10".
                 lbRating.Text = Me.LibraryDataSet.Movies.Rows.Item(DatasetRowID).Item(5) & "/10" 'Display the rating value in the label in the detailed info panel
 
                 'Display the rating image
 
-                If dblS2 < 0.5 Then
+                If Rating < 0.5 Then
                     pbR1.Image = My.Resources.rating0
                     pbR2.Image = My.Resources.rating0
                     pbR3.Image = My.Resources.rating0
@@ -79,7 +79,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 0.5 And dblS2 < 1 Then
+                If Rating >= 0.5 And Rating < 1 Then
                     pbR1.Image = My.Resources.rating0_1
                     pbR2.Image = My.Resources.rating0
                     pbR3.Image = My.Resources.rating0
@@ -92,7 +92,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 1 And dblS2 < 1.5 Then
+                If Rating >= 1 And Rating < 1.5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating0
                     pbR3.Image = My.Resources.rating0
@@ -105,7 +105,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 1.5 And dblS2 < 2 Then
+                If Rating >= 1.5 And Rating < 2 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating0_1
                     pbR3.Image = My.Resources.rating0
@@ -118,7 +118,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 2 And dblS2 < 2.5 Then
+                If Rating >= 2 And Rating < 2.5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating0
@@ -131,7 +131,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 2.5 And dblS2 < 3 Then
+                If Rating >= 2.5 And Rating < 3 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating0_1
@@ -144,7 +144,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 3 And dblS2 < 3.5 Then
+                If Rating >= 3 And Rating < 3.5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -157,7 +157,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 3.5 And dblS2 < 4 Then
+                If Rating >= 3.5 And Rating < 4 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -170,7 +170,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 4 And dblS2 < 4.5 Then
+                If Rating >= 4 And Rating < 4.5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -183,7 +183,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 4.5 And dblS2 < 5 Then
+                If Rating >= 4.5 And Rating < 5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -196,7 +196,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 5 And dblS2 < 5.5 Then
+                If Rating >= 5 And Rating < 5.5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -209,7 +209,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 5.5 And dblS2 < 6 Then
+                If Rating >= 5.5 And Rating < 6 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -222,7 +222,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 6 And dblS2 < 6.5 Then
+                If Rating >= 6 And Rating < 6.5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -235,7 +235,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 6.5 And dblS2 < 7 Then
+                If Rating >= 6.5 And Rating < 7 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -248,7 +248,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 7 And dblS2 < 7.5 Then
+                If Rating >= 7 And Rating < 7.5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -261,7 +261,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 7.5 And dblS2 < 8 Then
+                If Rating >= 7.5 And Rating < 8 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -274,7 +274,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 8 And dblS2 < 8.5 Then
+                If Rating >= 8 And Rating < 8.5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -287,7 +287,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 8.5 And dblS2 < 9 Then
+                If Rating >= 8.5 And Rating < 9 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -300,7 +300,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 9 And dblS2 < 9.5 Then
+                If Rating >= 9 And Rating < 9.5 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -313,7 +313,7 @@ Partial Public Class Main
                     pbR10.Image = My.Resources.rating0
                 End If
 
-                If dblS2 >= 9.5 And dblS2 < 10 Then
+                If Rating >= 9.5 And Rating < 10 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
@@ -329,7 +329,7 @@ Partial Public Class Main
 
                 ' Any value of 10 or more fills all ten stars. A rating of 12 therefore looks the
                 ' same as 10, while the label still shows "12/10".
-                If dblS2 >= 10 Then
+                If Rating >= 10 Then
                     pbR1.Image = My.Resources.rating1
                     pbR2.Image = My.Resources.rating1
                     pbR3.Image = My.Resources.rating1
