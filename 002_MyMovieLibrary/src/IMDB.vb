@@ -420,17 +420,17 @@ Module IMDB
         Dim Start As Integer
         Dim Movie_Cover As String
         Dim Runtime As String = ""
-        Dim CastList As String
+        Dim Rating As String
         Dim Cast As String
         Dim Year As String = ""
         Dim MovieID As String
 
-        CastList = ""
+        Rating = ""
         Review = ""
         Genres = ""
         Directors = ""
         Runtime = ""
-        CastList = ""
+        Rating = ""
         Cast = ""
         MovieID = ""
         Movie_Cover = ""
@@ -548,20 +548,19 @@ Module IMDB
 
                     ' The marker is 48 characters long, so +49 and -50 cut one character from each
                     ' end of the text inside the div.
-                    TempStr2 = HTMLSource.Substring(HTMLSource.IndexOf("<div class=""titlePageSprite star-box-giga-star"">") + 49, HTMLSource.IndexOf("</div>", HTMLSource.IndexOf("<div class=""titlePageSprite star-box-giga-star"">")) - HTMLSource.IndexOf("<div class=""titlePageSprite star-box-giga-star"">") - 50)
-                    CastList = TempStr2
+                    Rating = HTMLSource.Substring(HTMLSource.IndexOf("<div class=""titlePageSprite star-box-giga-star"">") + 49, HTMLSource.IndexOf("</div>", HTMLSource.IndexOf("<div class=""titlePageSprite star-box-giga-star"">")) - HTMLSource.IndexOf("<div class=""titlePageSprite star-box-giga-star"">") - 50)
 
                 End If
 
             Catch
-                CastList = ""
+                Rating = ""
             Finally
             End Try
             ' The decimal point becomes a comma, e.g. "7.8" becomes "7,8". Anything IsNumeric then
             ' rejects is cleared.
-            CastList = CastList.Replace(".", ",")
-            If IsNumeric(CastList) = False Then
-                CastList = ""
+            Rating = Rating.Replace(".", ",")
+            If IsNumeric(Rating) = False Then
+                Rating = ""
             End If
 
             'Get Runtime:
@@ -728,12 +727,12 @@ Module IMDB
         End If
 
         ' The list always has ten entries in the order of the list above, with empty strings where
-        ' a field was not found. The rating in slot 4 is held in CastList.
+        ' a field was not found.
         ResultList.Add(MovieName)
         ResultList.Add(Year)
         ResultList.Add(Genres)
         ResultList.Add(Review)
-        ResultList.Add(CastList)
+        ResultList.Add(Rating)
         ResultList.Add(Cast)
         ResultList.Add(Directors)
         ResultList.Add(MovieID)
