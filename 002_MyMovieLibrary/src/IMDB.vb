@@ -830,14 +830,14 @@ Module IMDB
 
             Dim Select_Source As String = HTMLSource.Substring(HTMLSource.IndexOf("<div id=""right"">"), HTMLSource.IndexOf("</div>", HTMLSource.IndexOf("<div id=""right"">")) - HTMLSource.IndexOf("<div id=""right"">"))
             Dim Count As Integer = 1
-            Dim Loops As Boolean = False
+            Dim Finished As Boolean = False
 
             ' Counts the links "page=2", "page=3", ... until one is missing, so links to pages 2
             ' and 3 give Quantity 3. Without the right div, only the first page is read.
-            While Loops = False
+            While Finished = False
                 Count = Count + 1
                 If Select_Source.Contains("page=" & Count) = False Then
-                    Loops = True
+                    Finished = True
                     Quantity = Count - 1
                 End If
             End While
