@@ -441,7 +441,7 @@ Public Class AddFolder
 
         Dim IMDBStr As New List(Of String)
         Dim Directors As String
-        Dim Writers As String
+        Dim Actors As String
         Dim Plot As String
         Dim Name As String
         Dim Rating As String
@@ -451,14 +451,14 @@ Public Class AddFolder
 
         'Get information and put it in tables
         IMDBStr = IMDB.GetMovieInformation(0, IMDBid)
-        ' These positions are fixed: 0 name, 1 year, 2 genre, 3 plot, 4 rating, 5 writers, 6
+        ' These positions are fixed: 0 name, 1 year, 2 genre, 3 plot, 4 rating, 5 actors, 6
         ' directors, 8 cover source and 9 duration.
         Name = IMDBStr(0)
         Year = IMDBStr(1)
         Genre = IMDBStr(2)
         Plot = IMDBStr(3)
         Rating = IMDBStr(4)
-        Writers = IMDBStr(5)
+        Actors = IMDBStr(5)
         Directors = IMDBStr(6)
         Duration = IMDBStr(9)
         Invoke(New MethodInvoker(AddressOf Application.DoEvents))
@@ -482,7 +482,7 @@ Public Class AddFolder
         NewGenre.Add(Genre)
         NewPlot.Add(Plot)
         NewRating.Add(Rating)
-        NewActors.Add(Writers)
+        NewActors.Add(Actors)
         NewDirector.Add(Directors)
         NewIMDBid.Add(IMDBid)
         NewFilepath.Add(Filepath)
