@@ -78,8 +78,8 @@ Public Class AddMovie
             ' When no file row has a media type, the General tab's media text is used instead.
             MediaString = Me.cbMedia.Text
         Else
-            For Each Movie In MediaList
-                MediaString = MediaString & Movie & ", "
+            For Each MediaName In MediaList
+                MediaString = MediaString & MediaName & ", "
             Next
             ' This strips the trailing ", " left by the loop. For example, DVD, DVD, BlueRay
             ' becomes "DVD, BlueRay".
