@@ -37,27 +37,27 @@ Public Class Rent
         For i = 0 To Main.LibraryDataSet.Rent.Rows.Count - 1
             If (Main.LibraryDataSet.Rent.Rows(i)(1) = MovieID) Then
                 Dim row As New DataGridViewRow
-                Dim temp01 As New DataGridViewTextBoxCell
-                Dim temp02 As New DataGridViewTextBoxCell
-                Dim temp03 As New DataGridViewTextBoxCell
-                Dim temp04 As New DataGridViewTextBoxCell
-                Dim temp05 As New DataGridViewTextBoxCell
+                Dim cellRentedTo As New DataGridViewTextBoxCell
+                Dim cellStatus As New DataGridViewTextBoxCell
+                Dim cellRentedOn As New DataGridViewTextBoxCell
+                Dim cellReturnedOn As New DataGridViewTextBoxCell
+                Dim cellNotes As New DataGridViewTextBoxCell
 
                 ' Cells are added in the order of the dgHistory columns: Rented To from column 3,
                 ' Status from 2, Rented On from 4, Returned On from 5, Notes from 6.
-                temp01.Value = Main.LibraryDataSet.Rent.Rows(i)(3)
-                temp02.Value = Main.LibraryDataSet.Rent.Rows(i)(2)
+                cellRentedTo.Value = Main.LibraryDataSet.Rent.Rows(i)(3)
+                cellStatus.Value = Main.LibraryDataSet.Rent.Rows(i)(2)
                 ' Removing "00:00:00" drops a midnight time from the culture-formatted text and
                 ' leaves the date with a trailing space. Any other time of day stays in the text.
-                temp03.Value = Main.LibraryDataSet.Rent.Rows(i)(4).ToString.Replace("00:00:00", "")
-                temp04.Value = Main.LibraryDataSet.Rent.Rows(i)(5).ToString.Replace("00:00:00", "")
-                temp05.Value = Main.LibraryDataSet.Rent.Rows(i)(6)
+                cellRentedOn.Value = Main.LibraryDataSet.Rent.Rows(i)(4).ToString.Replace("00:00:00", "")
+                cellReturnedOn.Value = Main.LibraryDataSet.Rent.Rows(i)(5).ToString.Replace("00:00:00", "")
+                cellNotes.Value = Main.LibraryDataSet.Rent.Rows(i)(6)
 
-                row.Cells.Add(temp01)
-                row.Cells.Add(temp02)
-                row.Cells.Add(temp03)
-                row.Cells.Add(temp04)
-                row.Cells.Add(temp05)
+                row.Cells.Add(cellRentedTo)
+                row.Cells.Add(cellStatus)
+                row.Cells.Add(cellRentedOn)
+                row.Cells.Add(cellReturnedOn)
+                row.Cells.Add(cellNotes)
 
                 dgHistory.Rows.Add(row)
 
@@ -69,28 +69,28 @@ Public Class Rent
 
             If (Main.LibraryDataSet.Rent.Rows(i)(2) = "Rented Out") Then
                 Dim row As New DataGridViewRow
-                Dim temp01 As New DataGridViewTextBoxCell
-                Dim temp02 As New DataGridViewTextBoxCell
-                Dim temp03 As New DataGridViewTextBoxCell
-                Dim temp04 As New DataGridViewTextBoxCell
+                Dim cellMovie As New DataGridViewTextBoxCell
+                Dim cellRentedTo As New DataGridViewTextBoxCell
+                Dim cellRentedOn As New DataGridViewTextBoxCell
+                Dim cellNotes As New DataGridViewTextBoxCell
 
                 ' The title comes from the last movie row with a matching ID. The cell stays empty
                 ' if there is none.
                 For ii = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
                     If (Main.LibraryDataSet.Movies.Rows(ii)(0) = Main.LibraryDataSet.Rent.Rows(i)(1)) Then
-                        temp01.Value = Main.LibraryDataSet.Movies.Rows(ii)(1)
+                        cellMovie.Value = Main.LibraryDataSet.Movies.Rows(ii)(1)
                     End If
                 Next
 
                 ' The order matches the dgList columns: Movie, Rented To, Rented On, Notes.
-                temp02.Value = Main.LibraryDataSet.Rent.Rows(i)(3)
-                temp03.Value = Main.LibraryDataSet.Rent.Rows(i)(4).ToString.Replace("00:00:00", "")
-                temp04.Value = Main.LibraryDataSet.Rent.Rows(i)(6)
+                cellRentedTo.Value = Main.LibraryDataSet.Rent.Rows(i)(3)
+                cellRentedOn.Value = Main.LibraryDataSet.Rent.Rows(i)(4).ToString.Replace("00:00:00", "")
+                cellNotes.Value = Main.LibraryDataSet.Rent.Rows(i)(6)
 
-                row.Cells.Add(temp01)
-                row.Cells.Add(temp02)
-                row.Cells.Add(temp03)
-                row.Cells.Add(temp04)
+                row.Cells.Add(cellMovie)
+                row.Cells.Add(cellRentedTo)
+                row.Cells.Add(cellRentedOn)
+                row.Cells.Add(cellNotes)
                 dgList.Rows.Add(row)
 
             End If
