@@ -19,18 +19,18 @@ Public Class ManageLists
             Dim ID As New DataGridViewTextBoxCell
             Dim Name As New DataGridViewTextBoxCell
             Dim Description As New DataGridViewTextBoxCell
-            Dim Description2 As New DataGridViewTextBoxCell
+            Dim Status As New DataGridViewTextBoxCell
 
             ID.Value = Main.LibraryDataSet.Lists.Rows(i).Item(0).ToString
             Name.Value = Main.LibraryDataSet.Lists.Rows(i).Item(1).ToString
             Description.Value = Main.LibraryDataSet.Lists.Rows(i).Item(2).ToString
             ' The status cell starts empty. Save reads it for every row.
-            Description2.Value = ""
+            Status.Value = ""
 
             row.Cells.Add(ID)
             row.Cells.Add(Name)
             row.Cells.Add(Description)
-            row.Cells.Add(Description2)
+            row.Cells.Add(Status)
             dgLists.Rows.Add(row)
         Next
 
