@@ -321,7 +321,7 @@ Public Class Reports
                     ColumnNames.Add(clbColumns.Items(i))
                 End If
             Next
-            Dim Columndefaultcount As Integer
+            Dim CellsSincePageBreak As Integer
             Dim Sortedlist(), SortedlistRow As Integer
             Dim SortedListString As String()
             Dim SortedListDate As Date()
@@ -369,7 +369,7 @@ Public Class Reports
             Dim RowItems As New List(Of String)
             Dim TableCell As String = ""
             Dim Rows As New List(Of String)
-            Dim addTR As Boolean = True
+            Dim FirstPage As Boolean = True
             Dim imagepath As String
             For i = 0 To ResultsID.Count - 1
 
@@ -416,17 +416,17 @@ Public Class Reports
                 If Cellcount = 2 Then
                     TableCell += vbNewLine & "</tr>"
                 End If
-                Columndefaultcount += 1
+                CellsSincePageBreak += 1
                 ' The first page break comes after 6 cells (3 rows) and every later one after 8
                 ' cells (4 rows), so breaks fall after films 6, 14, 22 and so on. Both counts are
                 ' even, so a break always follows a closed </tr>.
-                If Columndefaultcount = 6 And addTR = True Then
-                    Columndefaultcount = 0
-                    addTR = False
+                If CellsSincePageBreak = 6 And FirstPage = True Then
+                    CellsSincePageBreak = 0
+                    FirstPage = False
                     TableCell += vbNewLine & "</table><div id=""PageBreak""></div>" & vbNewLine & "<table width=""100%"">" & vbNewLine
                 End If
-                If Columndefaultcount = 8 Then
-                    Columndefaultcount = 0
+                If CellsSincePageBreak = 8 Then
+                    CellsSincePageBreak = 0
                     TableCell += vbNewLine & "</table><div id=""PageBreak""></div>" & vbNewLine & "<table width=""100%"">" & vbNewLine
                 End If
                 Rows.Add(TableCell)
