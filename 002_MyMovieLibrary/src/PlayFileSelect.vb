@@ -157,11 +157,8 @@ Public Class PlayFileSelect
         Dim currentMovie As LibraryDataSet.MoviesRow
         Dim currentMovieRow As Integer
 
-        Dim movieID
-        movieID = Main.RowID
-
         For i = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
-            If Main.LibraryDataSet.Movies.Rows(i).Item(0) = movieID Then
+            If Main.LibraryDataSet.Movies.Rows(i).Item(0) = Main.RowID Then
                 currentMovieRow = i
             End If
         Next
