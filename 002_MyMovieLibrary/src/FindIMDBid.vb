@@ -8,15 +8,15 @@ Public Class FindIMDBid
         dgMovieList.StateCommon.Background.Color1 = Main.SkinInactive1Color
 
         For i = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
-            Dim HasIMDB As Boolean = False
+            Dim IMDBMissing As Boolean = False
             ' The flag is set when column 8 is null or an empty string. Only those movies are
             ' listed.
             If Main.LibraryDataSet.Movies.Rows(i)(8).Equals(DBNull.Value) Then
-                HasIMDB = True
+                IMDBMissing = True
             Else
-                If Main.LibraryDataSet.Movies.Rows(i)(8).ToString = "" Then HasIMDB = True
+                If Main.LibraryDataSet.Movies.Rows(i)(8).ToString = "" Then IMDBMissing = True
             End If
-            If HasIMDB = True Then
+            If IMDBMissing = True Then
                 ' Movies with a null column 1 are skipped even when they lack an ID.
                 If Not Main.LibraryDataSet.Movies.Rows(i)(1).Equals(DBNull.Value) Then
                     Dim MovieID As String = Main.LibraryDataSet.Movies.Rows(i)(0).ToString
