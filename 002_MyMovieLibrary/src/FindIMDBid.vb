@@ -323,7 +323,7 @@ Public Class FindIMDBid
         btnCancelDownload.Show()
         Application.DoEvents()
 
-        Dim countID As Integer
+        Dim MovieRowIndex As Integer
         Dim row As LibraryDataSet.MoviesRow
         For i = 0 To dgMovieList.RowCount - 1
             If dgMovieList.Rows(i).Cells(0).Value = True Then
@@ -333,11 +333,11 @@ Public Class FindIMDBid
                         ' several match, the last one wins.
                         For c = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
                             If Main.LibraryDataSet.Movies.Rows(c)(0) = dgMovieList.Rows(i).Cells(1).Value Then
-                                countID = c
+                                MovieRowIndex = c
                             End If
                         Next
 
-                        row = Main.LibraryDataSet.Movies.Rows(countID)
+                        row = Main.LibraryDataSet.Movies.Rows(MovieRowIndex)
                         row.IMDB_ID = dgMovieList.Rows(i).Cells(5).Value
                         ' Fill reloads the whole table after each Update, so earlier row
                         ' references go stale. That is why the lookup is redone by index on every
