@@ -72,23 +72,23 @@ Public Class UpdateMovies
 
                 Dim IMDBInfo As New List(Of String)
                 Dim IMDBID As String = ""
-                Dim MovieID As String = ""
+                Dim MovieRowIndex As String = ""
                 For Each I As Integer In selectedMovies
 
                     Me.lbStatus.Text = "Updating '" & Main.dgMovieList.Rows(I).Cells(2).Value & "'. Please wait..."
                     Application.DoEvents()
 
                     IMDBID = ""
-                    MovieID = ""
+                    MovieRowIndex = ""
 
                     IMDBID = Main.dgMovieList.Rows(I).Cells(9).Value
 
                     ' This finds the table row whose key matches list cell 1, and the last match
-                    ' wins. Every selected movie needs a match, since CInt of an empty MovieID
+                    ' wins. Every selected movie needs a match, since CInt of an empty MovieRowIndex
                     ' fails.
                     For io As Integer = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
                         If Main.LibraryDataSet.Movies.Rows(io).Item(0) = Main.dgMovieList.Rows(I).Cells(1).Value Then
-                            MovieID = CStr(io)
+                            MovieRowIndex = CStr(io)
 
                         End If
                     Next
@@ -105,7 +105,7 @@ Public Class UpdateMovies
                             IMDBInfo(9) = 0
                         End If
 
-                        Dim Movierow As LibraryDataSet.MoviesRow = Main.LibraryDataSet.Movies.Rows(CInt(MovieID))
+                        Dim Movierow As LibraryDataSet.MoviesRow = Main.LibraryDataSet.Movies.Rows(CInt(MovieRowIndex))
 
                         ' Info items 0 to 6 go to columns 1 to 7, the same as grid rows 0 to 6.
                         ' Grid row 13 writes item 9 into column 14, and grid row 9 controls the
@@ -206,22 +206,22 @@ Public Class UpdateMovies
 
             Me.PanelProgress.Show()
 
-            Dim MovieID As String = ""
+            Dim MovieRowIndex As String = ""
 
             For Each I As Integer In selectedMovies
 
                 Me.lbStatus.Text = "Updating '" & Main.dgMovieList.Rows(I).Cells(2).Value & "'. Please wait..."
                 Application.DoEvents()
 
-                MovieID = ""
+                MovieRowIndex = ""
 
                 For io As Integer = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
                     If Main.LibraryDataSet.Movies.Rows(io).Item(0) = Main.dgMovieList.Rows(I).Cells(1).Value Then
-                        MovieID = CStr(io)
+                        MovieRowIndex = CStr(io)
 
                     End If
                 Next
-                Dim Movierow As LibraryDataSet.MoviesRow = Main.LibraryDataSet.Movies.Rows(CInt(MovieID))
+                Dim Movierow As LibraryDataSet.MoviesRow = Main.LibraryDataSet.Movies.Rows(CInt(MovieRowIndex))
 
                 For io As Integer = 0 To Me.dgFieldsToUpdate.Rows.Count - 1
                     If Me.dgFieldsToUpdate.Rows(io).Cells(0).Value = True Then
