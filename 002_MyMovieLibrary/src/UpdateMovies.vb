@@ -124,22 +124,22 @@ Public Class UpdateMovies
                         If Me.dgFieldsToUpdate.Rows(9).Cells(0).Value = True Then
                             ' The result is either "NoCover" or a path relative to
                             ' Database.DataPath.
-                            Dim url As String = IMDB.GetMovieCover(IMDBInfo.Item(8))
+                            Dim CoverPath As String = IMDB.GetMovieCover(IMDBInfo.Item(8))
 
-                            If url = "NoCover" Then
+                            If CoverPath = "NoCover" Then
 
                             Else
                                 ' The old cover for this Movie_ID is deleted first, since
                                 ' RenameFile fails if the target name already exists.
-                                Dim datanew As String = "\Cover\" & CStr(Movierow.Movie_ID) & ".jpg"
-                                If My.Computer.FileSystem.FileExists(Database.DataPath & datanew) Then
-                                    My.Computer.FileSystem.DeleteFile(Database.DataPath & datanew)
+                                Dim NewCoverPath As String = "\Cover\" & CStr(Movierow.Movie_ID) & ".jpg"
+                                If My.Computer.FileSystem.FileExists(Database.DataPath & NewCoverPath) Then
+                                    My.Computer.FileSystem.DeleteFile(Database.DataPath & NewCoverPath)
                                 End If
 
                                 ' RenameFile keeps the file in its own folder, so Cover points to
                                 ' it only if the download already sits in \Cover\.
-                                My.Computer.FileSystem.RenameFile(Database.DataPath & url, CStr(Movierow.Movie_ID) & ".jpg")
-                                Movierow.Cover = datanew
+                                My.Computer.FileSystem.RenameFile(Database.DataPath & CoverPath, CStr(Movierow.Movie_ID) & ".jpg")
+                                Movierow.Cover = NewCoverPath
                             End If
                         End If
 
