@@ -76,9 +76,9 @@ Public Class Backup
             CancelSub = True
             MessageBox.Show("The directory '" & My.Computer.FileSystem.GetParentPath(tbFilepath.Text) & "' does not exsist", "Cannot create backup", MessageBoxButtons.OK, MessageBoxIcon.Error)
         ElseIf My.Computer.FileSystem.FileExists(tbFilepath.Text) = True Then
-            Dim runSearch As DialogResult = MessageBox.Show("The file '" & tbFilepath.Text & "' does already exsist." & vbNewLine & _
+            Dim Overwrite As DialogResult = MessageBox.Show("The file '" & tbFilepath.Text & "' does already exsist." & vbNewLine & _
                                        "Do you want to overwrite the file", "File exist", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-            If runSearch = DialogResult.No Then
+            If Overwrite = DialogResult.No Then
                 CancelSub = True
             End If
         End If
