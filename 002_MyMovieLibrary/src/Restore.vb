@@ -23,11 +23,11 @@ Public Class Restore
 
         If My.Computer.FileSystem.DirectoryExists(BackupPath) Then
 
-            Dim Folders As New List(Of String)
-            Folders = My.Computer.FileSystem.GetFiles(BackupPath).ToList
+            Dim FilesInFolder As New List(Of String)
+            FilesInFolder = My.Computer.FileSystem.GetFiles(BackupPath).ToList
 
             Dim BackupFiles As New List(Of String)
-            For Each File In Folders
+            For Each File In FilesInFolder
                 ' EndsWith is case-sensitive, so files ending in ".MMLB" are not listed.
                 If File.EndsWith(".mmlb") Then
                     BackupFiles.Add(File)
