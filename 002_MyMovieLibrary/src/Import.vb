@@ -221,7 +221,7 @@ Public Class Import
 
         If imdbMissing Then
             ' The count excludes the mapping row.
-            Dim MB As DialogResult = MessageBox.Show("All " & Me.dgImportFile.RowCount - 1 & " movies was imported." & Chr(13) + Chr(10) & "Some or all of the movies are missing the IMDBid. You cannot download movie information or cover images for imdb without the IMDBid. Do you want to search for the missing IMDBid's based on the movie names?", "Import compleated", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            Dim MB As DialogResult = MessageBox.Show("All " & Me.dgImportFile.RowCount - 1 & " movies was imported." & vbNewLine & "Some or all of the movies are missing the IMDBid. You cannot download movie information or cover images for imdb without the IMDBid. Do you want to search for the missing IMDBid's based on the movie names?", "Import compleated", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If MB = Windows.Forms.DialogResult.Yes Then
                 FindIMDBid.Show()
             End If
