@@ -61,6 +61,13 @@ Public Class MainSearchListTests
             Assert.Equal("Alpha,Beta", Shown(Main))
             Main.cbSearchGenre1.Text = ""
             Main.cbSearchGenre2.Text = ""
+            ' A genre picked again after the blank entry narrows the list again
+            Main.cbSearchGenre1.SelectedIndex = 3
+            Main.cbSearchGenre1.SelectedIndex = 0
+            Assert.Equal("Alpha,Beta,Gamma", Shown(Main))
+            Main.cbSearchGenre1.SelectedIndex = 3
+            Assert.Equal("Alpha,Gamma", Shown(Main))
+            Main.cbSearchGenre1.SelectedIndex = 0
             Main.tbSearchActor.Text = "ann"
             Assert.Equal("Alpha,Gamma", Shown(Main))
             Main.tbSearchDirector.Text = "Eve"

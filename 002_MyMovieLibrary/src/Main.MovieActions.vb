@@ -739,7 +739,7 @@ Partial Public Class Main
         Box.Text = Text
     End Sub
 
-    Private Sub SearchField_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSearchName.TextChanged, cbSearchYearFrom.TextChanged, cbSearchYearTo.TextChanged, cbSearchGenre1.TextChanged, cbSearchGenre2.TextChanged, tbSearchActor.TextChanged, tbSearchDirector.TextChanged, cbSearchMedia.TextChanged
+    Private Sub SearchField_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSearchName.TextChanged, cbSearchYearFrom.TextChanged, cbSearchYearTo.TextChanged, cbSearchGenre1.TextChanged, cbSearchGenre2.TextChanged, tbSearchActor.TextChanged, tbSearchDirector.TextChanged, cbSearchMedia.TextChanged, cbSearchYearFrom.SelectedIndexChanged, cbSearchYearTo.SelectedIndexChanged, cbSearchGenre1.SelectedIndexChanged, cbSearchGenre2.SelectedIndexChanged, cbSearchMedia.SelectedIndexChanged
         ApplyFilter()
     End Sub
 
