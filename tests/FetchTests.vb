@@ -287,7 +287,14 @@ Public Class FetchTests
         Assert.True(Updater.Visible)
         Assert.Equal({True, False}, {CBool(Main.dgMovieList.Rows(0).Cells(0).Value), CBool(Main.dgMovieList.Rows(1).Cells(0).Value)})
 
+        ' Ticked with it, a movie whose IMDB id is stored as no value (as Import leaves it) is skipped
+        Dim Unknown As My_Movie_Library.LibraryDataSet.MoviesRow = Main.LibraryDataSet.Movies.Rows(1)
+        Unknown.Item("IMDB_ID") = DBNull.Value
+        Main.MoviesTableAdapter.Update(Unknown)
+        Main.dgMovieList.Rows(1).Cells(0).Value = True
         Assert.Equal({"Update from IMDB?"}, Answering(DialogResult.Yes, Sub() Updater.btnGetInfo.PerformClick()))
+        Unknown = Main.LibraryDataSet.Movies.Rows(1)
+        Assert.Equal({"Not On The Stand-in", "The plot of Not On The Stand-in", DBNull.Value}, {Unknown.Name, Unknown.Plot, Unknown.Item("IMDB_ID")})
         Movie = Main.LibraryDataSet.Movies.Rows(0)
         Assert.Equal({"The Quiet Lantern", "Drama", "7,0", "Sven Okonkwo", "Clara Vey, Ben Ashdown"}, {Movie.Name, Movie.Genre, Movie.Rating, Movie.Director, Movie.Actors})
         Assert.StartsWith("A night watchman lights one lantern", Movie.Plot)

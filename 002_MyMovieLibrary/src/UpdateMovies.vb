@@ -81,7 +81,7 @@ Public Class UpdateMovies
                     IMDBID = ""
                     MovieRowIndex = ""
 
-                    IMDBID = Main.dgMovieList.Rows(I).Cells(9).Value
+                    IMDBID = Convert.ToString(Main.dgMovieList.Rows(I).Cells(9).Value)
 
                     ' This finds the table row whose key matches list cell 1, and the last match
                     ' wins. Every selected movie needs a match, since CInt of an empty MovieRowIndex
